@@ -1,0 +1,3 @@
+Public Class frmReg
+    Inherits System.Windows.Forms.Form
+End Class
