@@ -581,7 +581,7 @@ l3:
 
     End Sub
     Private Sub butexpln_Click(sender As Object, e As EventArgs) Handles butexpln.Click
-        Dim frmhtml As New frmhtmlflashcard
+        Dim frmhtml As New frmsimletflashcard
         frmhtml.ShowDialog()
         frmhtml.Text = "Flash Card"
     End Sub

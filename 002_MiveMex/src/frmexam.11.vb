@@ -499,7 +499,7 @@ Partial Public Class frmexam
     Private Sub butflashcard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butflashcard.Click
         mblnFlashClk = True
         ' A new flash card form is created on every click.
-        Dim frmflash = New frmhtmlflashcard
+        Dim frmflash = New frmsimletflashcard
         frmflash.ShowDialog()
         frmflash.Text = "Flash Card"
 

@@ -153,7 +153,7 @@ Partial Public Class frmexam
         ' opens non-modally after any dialog above has closed.
         If strexhibitpath <> "" And strexhibitpath <> "NA" Then
 
-            Dim objsimandmflash As New frmflashsim
+            Dim objsimandmflash As New frmexhibit
             objsimandmflash.Show()
         End If
 

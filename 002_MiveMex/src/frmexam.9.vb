@@ -247,7 +247,7 @@ Partial Public Class frmexam
 
             frmreview.lbltime.Text = lbltime.Text
         ElseIf mblnFlashClk Then
-            frmflashcard.lbltime.Text = lbltime.Text
+            frmsimletflashcard.lbltime.Text = lbltime.Text
         ElseIf mblnnotesclk Then
             frmnotes.lbltime.Text = lbltime.Text
         ElseIf mblnsimclk Then
@@ -273,7 +273,7 @@ Partial Public Class frmexam
             Me.Dispose()
         ElseIf mblnFlashClk Then
             mblnFlashClk = False
-            frmflashcard.butclose_Click(Nothing, New System.EventArgs())
+            frmsimletflashcard.butclose_Click(Nothing, New System.EventArgs())
             Dim frmgradetest As New frmgrade
             frmgradetest.WindowState = mywindowstate
             frmgradetest.Show()

@@ -831,7 +831,7 @@ Public Class frmsimlet
     ''' it is shown.
     ''' </summary>
     Private Sub butexpln_Click(sender As Object, e As EventArgs) Handles butexpln.Click
-        Dim frmsimletexp As New frmflashcard
+        Dim frmsimletexp As New frmsimletflashcard
         frmsimletexp.Show()
         frmsimletexp.lbltime.Visible = False
         frmsimletexp.Text = "Flash Card"

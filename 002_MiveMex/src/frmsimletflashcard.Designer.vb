@@ -75,6 +75,11 @@ Partial Class frmsimletflashcard
         Me.BackColor = System.Drawing.Color.Snow
         Me.ClientSize = New System.Drawing.Size(544, 365)
         Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.lbltime = New System.Windows.Forms.Label()
+        Me.lbltime.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.lbltime.Name = "lbltime"
+        Me.lbltime.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Controls.Add(Me.lbltime)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmsimletflashcard"
         Me.Text = "Flash Card"
@@ -86,4 +91,5 @@ Partial Class frmsimletflashcard
     Friend WithEvents txtexpln As System.Windows.Forms.TextBox
     Friend WithEvents butclose As System.Windows.Forms.Button
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lbltime As System.Windows.Forms.Label
 End Class

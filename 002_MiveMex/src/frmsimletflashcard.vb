@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Public Class frmsimletflashcard
 
-    Private Sub butclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butclose.Click
+    Public Sub butclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butclose.Click
         Me.Close()
         Me.Dispose(False)
     End Sub

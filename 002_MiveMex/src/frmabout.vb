@@ -1,0 +1,3 @@
+Public Class frmabout
+    Inherits System.Windows.Forms.Form
+End Class

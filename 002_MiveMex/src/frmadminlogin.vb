@@ -1,0 +1,3 @@
+Public Class frmadminlogin
+    Inherits System.Windows.Forms.Form
+End Class

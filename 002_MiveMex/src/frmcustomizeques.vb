@@ -1,0 +1,3 @@
+Public Class frmcustomizeques
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmexamconf
+    Inherits System.Windows.Forms.Form
+End Class

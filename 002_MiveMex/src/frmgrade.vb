@@ -1,0 +1,3 @@
+Public Class frmgrade
+    Inherits System.Windows.Forms.Form
+End Class

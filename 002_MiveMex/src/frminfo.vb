@@ -1,0 +1,3 @@
+Public Class frminfo
+    Inherits System.Windows.Forms.Form
+End Class
