@@ -39,6 +39,26 @@ Public Module TestSupport
         Return texts
     End Function
 
+    ''' <summary>The rows a query gives on the program's database, read through a second SQLite connection.</summary>
+    Public Function Rows(ByVal sql As String, ByVal ParamArray values() As Object) As List(Of Object())
+        Dim result As New List(Of Object())
+        Using db As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & (modcon.App_path() & "\MiveMex.mdb").Replace("\", "/"))
+            db.Open()
+            Dim cmd As New Mono.Data.Sqlite.SqliteCommand(sql, db)
+            For Each value As Object In values
+                cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = value})
+            Next
+            Using dr = cmd.ExecuteReader()
+                While dr.Read()
+                    Dim row(dr.FieldCount - 1) As Object
+                    dr.GetValues(row)
+                    result.Add(row)
+                End While
+            End Using
+        End Using
+        Return result
+    End Function
+
     ''' <summary>The open form of type T, or Nothing.</summary>
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
