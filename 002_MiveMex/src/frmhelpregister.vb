@@ -1,0 +1,3 @@
+Public Class frmhelpregister
+    Inherits Registration.frmReg
+End Class
