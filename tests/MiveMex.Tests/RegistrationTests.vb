@@ -102,15 +102,9 @@ Public Class RegistrationTests
         Return print
     End Function
 
-    ' Clicks Print To File, answers each message box (Mono's MessageBoxForm) and returns their texts.
+    ' Clicks Print To File, answers each message box and returns their texts.
     Private Function PrintAnswering(print As Form, answer As DialogResult) As List(Of String)
-        Dim texts As New List(Of String)
-        WhenShown(GetType(Form), Sub(f)
-                                     If f.GetType().Name <> "MessageBoxForm" Then Return
-                                     texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                                     f.DialogResult = answer
-                                 End Sub, Sub() Click(print, "cmdPrintFile"))
-        Return texts
+        Return Answering(answer, Sub() Click(print, "cmdPrintFile"))
     End Function
 
     ' Runs act from a timer on each visible form of type t that this thread shows while run (modal or not) goes on.
