@@ -735,7 +735,7 @@ Public Class frmmode
 
             ' Dispose is used instead of Close, so FormClosing is not raised. The user count is
             ' not saved and the application does not exit when moving to the next form.
-            Me.Dispose(False)
+            Me.Dispose()
 
         ElseIf rdoexammode.Checked Then
 
@@ -1533,7 +1533,7 @@ Public Class frmmode
         Me.Dispose()
     End Sub
 
-    Private Sub validate_noofquesperexam(ByVal intnoofexams As Integer)
+    Friend Sub validate_noofquesperexam(ByVal intnoofexams As Integer)
 
         Dim cmd As New OleDbCommand("select count(*) from questions", con)
         Dim dr As OleDbDataReader

@@ -67,7 +67,7 @@ Public Class frmmultiuserlogin
 
             Dim frm As New frmmode
             frm.Show()
-            Me.Dispose(False)
+            Me.Dispose()
         End If
     End Sub
 

@@ -319,7 +319,7 @@ Public Class frmsettings
         Call procto_updatebookmarkflag()
         frmexam.Show()
         Me.Cursor = Cursors.Default
-        Dispose(False)
+        Dispose()
 
     End Sub
 
