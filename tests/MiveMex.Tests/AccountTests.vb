@@ -91,7 +91,6 @@ Public Class AccountTests
         AddUser(1, "anna", "pw1")
         AddUser(2, "bob", "pw2")
         Dim login As frmmultiuserlogin = MultiUserLogin()
-        login.cbousername.Focus()
         login.cbousername.Text = "anna"
         login.txtpasswd.Text = "bad"
         Assert.Equal({"Enter correct password of a user"}, Answering(DialogResult.OK, Sub() login.butenter.PerformClick()))
