@@ -18,7 +18,7 @@ Public Class frmsingleuser
             gstrsuser = Trim(txtusername.Text)
             Dim frm As New frmmode
             frm.Show()
-            Me.Dispose(False)
+            Me.Dispose()
         End If
     End Sub
 
@@ -28,13 +28,25 @@ Public Class frmsingleuser
         gblnedituser = True
         Dim frm As New frmmultiuserlogin
         frm.Show()
-        Me.Dispose(False)
+        Me.Dispose()
     End Sub
 
     Private Sub butexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butexit.Click
         If MsgBox("Do you want to exit?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             modcon.procto_saveusercount()
             Application.Exit()
+        End If
+    End Sub
+
+    ''' <summary>[X] ends the program as Exit does, also when a hidden mode screen is still open.</summary>
+    Private Sub frmsingleuser_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            If MsgBox("Do you want to exit?", MsgBoxStyle.YesNo, "Exit") = MsgBoxResult.Yes Then
+                modcon.procto_saveusercount()
+                Application.Exit()
+            Else
+                e.Cancel = True
+            End If
         End If
     End Sub
 End Class
