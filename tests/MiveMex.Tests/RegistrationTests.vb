@@ -3,6 +3,10 @@ Public Class RegistrationTests
     Private Const Pid As String = "ABCD-1234-EF56-7890"
     Private ReadOnly mail As New Registration.frmEmail
 
+    Public Sub New()
+        CloseAll()
+    End Sub
+
     <Theory>
     <InlineData("someone@example.com", True)>
     <InlineData("some.one_2-x@mail.example.co", True)>
