@@ -498,7 +498,7 @@ l3:
     ''' True only when every placeholder row has AnsSel equal to Dispcoranssrno; a question with no
     ''' placeholder rows counts as correct.
     ''' </summary>
-    Private Function checkanscor() As Boolean
+    Friend Function checkanscor() As Boolean
         Dim retvalue As Boolean = True
         Dim cmddragansans As OleDb.OleDbCommand = New OleDb.OleDbCommand("SELECT dispcoranssrno,AnsSel FROM DragDropType1 where QId = ? and dispcoranssrno<>0", con)
         cmddragansans.Parameters.AddWithValue("?", gintqid)

@@ -174,7 +174,7 @@ Partial Public Class frmexam
     ''' Returns True only if every correct row has AnsSel equal to AnsSrno. If no correct rows
     ''' exist, it also returns True.
     ''' </summary>
-    Private Function checkansfor_dragdroptype2ques() As Boolean
+    Friend Function checkansfor_dragdroptype2ques() As Boolean
         Dim blnchk As Boolean
         Dim blnansmatch As Boolean = True
         Dim cmdans As New OleDbCommand("select AnsSrno,AnsSel from DragNDrop where Qid=? and AnsCor=yes", con)
@@ -201,7 +201,7 @@ Partial Public Class frmexam
     ''' Returns True when every slot's selection equals its answer, in AnsInd order. Slots whose
     ''' answer is 'NA' are excluded, and an empty set counts as correct.
     ''' </summary>
-    Private Function checkansfor_dragdroptype3ques() As Boolean
+    Friend Function checkansfor_dragdroptype3ques() As Boolean
 
         Dim cmd As New OleDbCommand("SELECT Answer,AnsSel FROM DragNDrop1 where QId = ? and Answer<>'NA' order by AnsInd", con)
         cmd.Parameters.AddWithValue("?", gintqid)

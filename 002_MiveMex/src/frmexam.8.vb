@@ -40,7 +40,7 @@ Partial Public Class frmexam
         Call calculate_testletscore()
     End Sub
 
-    Private Sub calculate_testletscore()
+    Friend Sub calculate_testletscore()
         Dim cmd As OleDbCommand
         Dim rd, rd1 As OleDbDataReader
         Dim score As Integer
@@ -137,7 +137,7 @@ Partial Public Class frmexam
         Call calculate_simletscore()
     End Sub
 
-    Private Sub calculate_simletscore()
+    Friend Sub calculate_simletscore()
         Dim cmd As OleDbCommand
         Dim rd, rd1 As OleDbDataReader
         Dim simscore As Integer
@@ -366,7 +366,7 @@ Partial Public Class frmexam
 
     End Sub
 
-    Private Function checksingtypeansin_resmode(ByVal anssel As Integer) As Boolean
+    Friend Function checksingtypeansin_resmode(ByVal anssel As Integer) As Boolean
 
         Dim cmd As OleDbCommand
         Dim rd As OleDbDataReader
@@ -387,7 +387,7 @@ Partial Public Class frmexam
 
     End Function
 
-    Private Function checkmultipletypeansin_resmode(ByVal anssel As Integer) As Boolean
+    Friend Function checkmultipletypeansin_resmode(ByVal anssel As Integer) As Boolean
 
         Dim cmd As OleDbCommand
         Dim rd As OleDbDataReader

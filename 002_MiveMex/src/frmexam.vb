@@ -65,16 +65,16 @@ Partial Public Class frmexam
     Private prevstrsize As Integer
     Private blnprevdisabled As Boolean
     Private nooftestqus As Integer
-    Private scsubqid As Integer
-    Private subqtype As String
+    Friend scsubqid As Integer
+    Friend subqtype As String
     Private scsubqname As String
     ''' <summary>
     ''' Public, so code outside this form can set this flag as well as read it.
     ''' </summary>
     Public mblnFromShAns As Boolean
     Private simqname As String
-    Private simsubqid As Integer
-    Private simsubqtyp As String
+    Friend simsubqid As Integer
+    Friend simsubqtyp As String
     Private simsubqname As String
     Private noofsimqus As Integer
     Private expconf As String

@@ -87,7 +87,7 @@ Public Class frmsimulator
             show_simuquesans()
         End If
     End Sub
-    Private Sub checkansfor_simulatortypeques(ByVal shqid As Int16)
+    Friend Function checkansfor_simulatortypeques(ByVal shqid As Int16) As Boolean
         Dim con_check2 As OleDb.OleDbCommand
         Dim rec_check2 As OleDb.OleDbDataReader
 
@@ -109,11 +109,11 @@ Public Class frmsimulator
         rec_check2.Close()
         If (intcountCommand = intcountCmdTyped) Then
 
-            Exit Sub
+            Return True
         End If
         show_simuquesans()
 
-    End Sub
+    End Function
 
     Private Sub populate_simuinstruction()
         ReDim intlblinsttops(0)
