@@ -10,6 +10,8 @@ Namespace My
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
+            ' GDI+ text: under Mono's GDI text a bordered AutoSize label leaves out its border and shows no text.
+            System.Windows.Forms.Application.SetCompatibleTextRenderingDefault(True)
             modcon.open_connection()
             Me.MainForm = New frmsingleuser
         End Sub

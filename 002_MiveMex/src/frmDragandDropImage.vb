@@ -165,12 +165,13 @@ Public Class frmDragandDropImage
             lblQuestion.Text = (rs.Item("QName"))
             lblQuestion.Font = New Font("Microsoft Sans Serif", gintfontsize, FontStyle.Regular)
             lblQuestion.MaximumSize = New Size(panelquestion.Width - 30, 0)
+            wraplabel(lblQuestion)
             intctltops(UBound(intctltops)) = lblQuestion.Top
             ' Grows the array so the next write lands in the new last slot; after both writes
             ' intctltops holds the label top and the picture top.
             ReDim Preserve intctltops(UBound(intctltops) + 1)
             ' Paths in ImgPathType1 are relative to the application folder.
-            PicboxQuestion.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\" & rs.Item("ImgPathType1"))
+            PicboxQuestion.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/" & rs.Item("ImgPathType1"))
             PicboxQuestion.SizeMode = PictureBoxSizeMode.AutoSize
             PicboxQuestion.Top = lblQuestion.Top + lblQuestion.Height + 25
             intctltops(UBound(intctltops)) = PicboxQuestion.Top
@@ -520,7 +521,7 @@ l3:
         rs.Read()
         If rs.HasRows Then
             picboxcorans.Visible = True
-            picboxcorans.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\" & rs.Item("ImgPathType1"))
+            picboxcorans.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/" & rs.Item("ImgPathType1"))
             picboxcorans.SizeMode = PictureBoxSizeMode.AutoSize
             picboxcorans.Top = lblrevcorans.Top + lblrevcorans.Height + 25
             intlblcoranstops(UBound(intlblcoranstops)) = picboxcorans.Top

@@ -129,13 +129,15 @@ Partial Public Class frmexam
         mblnsimclk = True
         Select Case strQuestType
             Case "SIM"
-                Dim objsimulator As New frmsimulator
+                Dim objsimulator As frmsimulator = frmsimulator
                 objsimulator.ShowDialog()
+                objsimulator.Dispose()
 
             Case "SML"
                 Me.Cursor = Cursors.WaitCursor
-                Dim objsimlet As New frmsimlet
+                Dim objsimlet As frmsimlet = frmsimlet
                 objsimlet.ShowDialog()
+                objsimlet.Dispose()
                 Me.Cursor = Cursors.Default
 
             Case "DT1"
@@ -213,7 +215,7 @@ Partial Public Class frmexam
                     butsimulator.Visible = True
                 Else
                     pictestletques.Visible = True
-                    path = My.Application.Info.DirectoryPath & "\" & strexhibitpath
+                    path = My.Application.Info.DirectoryPath & "/" & strexhibitpath
                     ' The image is loaded before AutoSize and positioning, so the picture box is
                     ' sized to that image.
                     pictestletques.Load(path)
@@ -370,12 +372,12 @@ Partial Public Class frmexam
         ' nothing. pictogglecolor_Click repeats this logic, so keep the two in step.
         If pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/toggleblack.jpg")
             changefrom_blacktowhite()
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
         ElseIf pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/togglewhite.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_whitetoblack()
         End If
@@ -385,7 +387,7 @@ Partial Public Class frmexam
         ' Unlike the picture toggle, this always switches to full screen, even if it is already in
         ' that mode.
         picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-        picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+        picfullscreen.Load(My.Application.Info.DirectoryPath & "/normalscreen.jpg")
         ' The form caption is stored before proctosetscreenforfullmode runs, matching the
         ' picture-click path.
         simsubqtyp = Me.Text
@@ -398,12 +400,12 @@ Partial Public Class frmexam
     Private Sub pictogglecolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictogglecolor.Click
         If pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/toggleblack.jpg")
             changefrom_blacktowhite()
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
         ElseIf pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/togglewhite.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_whitetoblack()
         End If
@@ -414,13 +416,13 @@ Partial Public Class frmexam
         ' full screen now.
         If picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/fullscreen.jpg")
             proctosetdefvalues()
             gstrscreenmode = "normalscreen"
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
         ElseIf picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/normalscreen.jpg")
             simsubqtyp = Me.Text
             proctosetscreenforfullmode()
             gstrscreenmode = "fullscreen"

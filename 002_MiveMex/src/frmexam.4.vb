@@ -312,7 +312,7 @@ Partial Public Class frmexam
         If strnote <> "NA" And strnote <> "" Then
             Me.butnotes.Enabled = True
 
-            Me.butnotes.Image = Bitmap.FromFile(My.Application.Info.DirectoryPath & "\correct.gif")
+            Me.butnotes.Image = Bitmap.FromFile(My.Application.Info.DirectoryPath & "/correct.gif")
             Me.butnotes.ImageAlign = ContentAlignment.MiddleRight
 
         Else
@@ -354,7 +354,7 @@ Partial Public Class frmexam
             qid = dtrqans(0)
             strscmq = dtrqans(1)
             nooftestqus = dtrqans(2)
-            pictescmq = Image.FromFile(My.Application.Info.DirectoryPath & "\" & dtrqans(3))
+            pictescmq = Image.FromFile(My.Application.Info.DirectoryPath & "/" & dtrqans(3))
         End If
         dtrqans.Close()
         pictestletques.Visible = True
@@ -372,6 +372,7 @@ Partial Public Class frmexam
         ' The width is capped after the label is added to the panel. Text wraps at the panel width
         ' less 50 px, so the label's height grows with the text.
         lbltestletquesdes.MaximumSize = New Size(panelques.Width - 50, 0)
+        wraplabel(lbltestletquesdes)
 
         lbltestletques = New System.Windows.Forms.Label()
         lbltestletques.AutoSize = True
@@ -386,6 +387,7 @@ Partial Public Class frmexam
         panelques.Controls.Add(lbltestletques)
 
         lbltestletques.MaximumSize = New Size(panelques.Width - 50, 0)
+        wraplabel(lbltestletques)
 
         pictestletques.Top = lbltestletques.Top + lbltestletques.Height
         pictestletques.Left = lbltestletques.Left
@@ -465,6 +467,7 @@ Partial Public Class frmexam
         lblmcsaques.Location = New System.Drawing.Point(17, 19)
         lblmcsaques.Size = New System.Drawing.Size(intdisplen, intdisplen)
         lblmcsaques.MaximumSize = New Size(panelques.Width - 50, 0)
+        wraplabel(lblmcsaques)
 
         lblmcsaques.AutoSize = True
         lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)

@@ -383,7 +383,7 @@ Partial Public Class frmexam
             butnotes.Enabled = True
             ' The icon is loaded from correct.gif in the application folder. Image.FromFile throws
             ' FileNotFoundException if it is missing.
-            butnotes.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\correct.gif")
+            butnotes.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/correct.gif")
             butnotes.ImageAlign = ContentAlignment.MiddleRight
         Else
             butnotes.Enabled = False

@@ -40,6 +40,7 @@ Partial Public Class frmexam
         ' Height 0 leaves height unbounded, so question text wraps 50 pixels short of the panel
         ' width and grows down. Answers are placed from the resulting height.
         lblmcsaques.MaximumSize = New System.Drawing.Size(panelques.Width - 50, 0)
+        wraplabel(lblmcsaques)
 
         'Copied CODE
         Call proctoset_tablepanellayoutdef()
@@ -283,6 +284,7 @@ Partial Public Class frmexam
         rslblcatandques.Close()
 
         lblmcsaques.MaximumSize = New System.Drawing.Size(panelques.Width - 50, 0)
+        wraplabel(lblmcsaques)
 
         'randomly have the question options created for type 2 drag drop questions
         randomizedragtype2_questionoptions()

@@ -42,6 +42,7 @@ Partial Public Class frmexam
         ' A height of 0 leaves the height unlimited, so AutoSize wraps the question to the panel
         ' width less 50.
         lblmcsaques.MaximumSize = New Size(panelques.Width - 50, 0)
+        wraplabel(lblmcsaques)
 
         ' to position the question with respect to panel border
         proctoset_tablepanellayoutdef()
@@ -534,7 +535,7 @@ Partial Public Class frmexam
         ' the question has no note.
         If rstusernotes.HasRows Then
             If rstusernotes(0) <> "NA" Then
-                butnotes.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\correct.gif")
+                butnotes.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/correct.gif")
                 butnotes.ImageAlign = ContentAlignment.MiddleRight
 
             Else

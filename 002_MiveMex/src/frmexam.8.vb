@@ -13,6 +13,10 @@ Partial Public Class frmexam
         Dim i, v As Integer
         Dim blnschk As Boolean = False
 
+        cmdans = New OleDbCommand("update Testlet_ScAns set AnsSel=0 where Qid=? and SubQid=?", con)
+        cmdans.Parameters.AddWithValue("@Qid", gintqid)
+        cmdans.Parameters.AddWithValue("@SubQid", scsubqid)
+        cmdans.ExecuteNonQuery()
         If subqtype = "S" Then
             For i = 0 To UBound(rdotestsim)
                 If rdotestsim(i).Checked Then
@@ -319,6 +323,9 @@ Partial Public Class frmexam
 
     Private Sub dispdefaultansfor_dragtype3ques()
         Dim index As Integer
+        Dim cmd As New OleDbCommand("update DragNDrop1 set AnsSel=Null where QId=?", con)
+        cmd.Parameters.AddWithValue("@QId", gintqid)
+        cmd.ExecuteNonQuery()
 
         For index = 0 To 9
             If lbldragtype2ans(index).Visible Then

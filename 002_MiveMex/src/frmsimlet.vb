@@ -155,6 +155,7 @@ Public Class frmsimlet
         ' The height of 0 removes any height cap, so the label wraps at the panel width less 30
         ' px.
         lblsimletques.MaximumSize = New System.Drawing.Size((panelsimletinstr.Width) - 30, 0)
+        wraplabel(lblsimletques)
         ' The original top is kept so that a scroll offset can be subtracted from it later.
         inttestsimlbltops(0) = lblsimletques.Top
 
@@ -286,6 +287,10 @@ Public Class frmsimlet
         Dim itemindb As Boolean = False
 
 
+        Simletdeleteans = New OleDbCommand("update Simlet_Ans set AnsSel=0 where Qid=? and SubQid=?", con)
+        Simletdeleteans.Parameters.AddWithValue("@Qid", gintqid)
+        Simletdeleteans.Parameters.AddWithValue("@SubQid", simsubqid)
+        Simletdeleteans.ExecuteNonQuery()
         If simsubqtyp = "S" Then
             For cntrbc As Integer = 0 To UBound(rdotestsim)
 

@@ -18,6 +18,8 @@ Public Class frmsimulator
     Dim strCmdTypedSplit() As String
     Dim strrevtmp As String
 #End Region
+    ' Stands in for the terminal control that sat in panelsimactivex: what is typed here is saved and checked.
+    Friend txtsimterminal As New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill}
 
     Private Const SC_RESTORE As Integer = 0
     Private Const WM_SIZE As Integer = 5
@@ -56,6 +58,7 @@ Public Class frmsimulator
 
     Private Sub frmsimulator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         getconn()
+        panelsimactivex.Controls.Add(txtsimterminal)
         panelsimuques.VerticalScroll.Value = 0
         panelsimdes.VerticalScroll.Value = 0
         ' Cleared before populate_simuques refills it, so no earlier text is reused.
@@ -124,6 +127,7 @@ Public Class frmsimulator
             "statement.The problem statement gives you task to perform and information you need to solve the problem." & _
             "A vertical scrolbar is to the right of the problem statement window. The problem statement window visble at all times."
         lblsimuinstr.MaximumSize = New System.Drawing.Size(panelsimdes.Width - 20, 0)
+        wraplabel(lblsimuinstr)
 
         ' Index 0 holds the label's starting Top, and the scroll handlers offset from it. The
         ' ReDim Preserve leaves one unused slot.
@@ -154,6 +158,7 @@ Public Class frmsimulator
         End If
 
         lblsimuques.MaximumSize = New System.Drawing.Size(panelsimuques.Width - 50, 0)
+        wraplabel(lblsimuques)
         rec_conf.Close()
     End Sub
     Private Sub vscrsimdes_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
@@ -186,7 +191,7 @@ Public Class frmsimulator
         Dim acc_restofile As OleDb.OleDbCommand
         Dim rec_restofile As OleDb.OleDbDataReader
         Dim acc_updconfrtfile As OleDb.OleDbCommand
-        Dim tmprestrring As String = ""
+        Dim tmprestrring As String = txtsimterminal.Text
         Dim resfilname As String = ""
 
 
@@ -476,6 +481,7 @@ Public Class frmsimulator
         If gblnrevbutclk = True Or gblnResOpen = True Then
             ass = strrevtmp & vbNewLine & ass
         End If
+        txtsimterminal.Text = ass
 
     End Sub
     ''' <summary>

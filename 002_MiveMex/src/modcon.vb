@@ -102,6 +102,21 @@ Public Module modcon
         fill_questids(qids.Take(intNoQues).ToList(), blnRandQues, blnRandAns)
     End Sub
 
+    ''' <summary>
+    ''' Mono keeps an AutoSize label one line high whatever its MaximumSize, so text meant to wrap is cut
+    ''' off. This keeps lbl as high as its text wrapped at MaximumSize.Width, also after its text or font changes.
+    ''' </summary>
+    Public Sub wraplabel(ByVal lbl As Label)
+        AddHandler lbl.TextChanged, AddressOf fitlabel
+        AddHandler lbl.FontChanged, AddressOf fitlabel
+        fitlabel(lbl, EventArgs.Empty)
+    End Sub
+
+    Private Sub fitlabel(ByVal sender As Object, ByVal e As EventArgs)
+        Dim lbl As Label = sender
+        lbl.MinimumSize = New Size(0, TextRenderer.MeasureText(lbl.Text, lbl.Font, New Size(lbl.MaximumSize.Width, 0), TextFormatFlags.WordBreak).Height)
+    End Sub
+
     ''' <summary>Run on every exit: the database is closed so all that was written is kept.</summary>
     Public Sub procto_saveusercount()
         con.Close()
