@@ -42,6 +42,7 @@ Partial Public Class frmexam
         ' A height of 0 leaves the height unlimited, so AutoSize wraps the question to the panel
         ' width less 50.
         lblmcsaques.MaximumSize = New Size(panelques.Width - 50, 0)
+        wraplabel(lblmcsaques)
 
         ' to position the question with respect to panel border
         proctoset_tablepanellayoutdef()
