@@ -201,7 +201,7 @@ Public Class frmcandresults
                         Dim strrequest As HttpWebRequest
                         Dim uri As Uri
                         Dim stream As IO.Stream = Nothing
-                        uri = New Uri("http://www.reports.example/write.php")
+                        uri = New Uri(My.Settings.ReportUrl)
                         strrequest = WebRequest.Create(uri)
                         Dim strmailid As String = ""
                         strmailid = stremailid

@@ -112,7 +112,7 @@ Public Class frmsendfeedback
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
                 Dim mystream As System.IO.Stream = Nothing
-                Dim myuri As New Uri("https://www.feedback-portal.example/Feedback.php")
+                Dim myuri As New Uri(My.Settings.FeedbackUrl)
                 Dim mywebrequest As HttpWebRequest
                 mywebrequest = DirectCast(HttpWebRequest.Create(myuri), HttpWebRequest)
 

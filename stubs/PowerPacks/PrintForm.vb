@@ -1,6 +1,6 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks.Printing.PrintForm, which is not on this machine.
-' Only the members the program calls: it prints an image of the form (or its client area) through
-' System.Drawing.Printing with the PrintAction and PrinterSettings it was given.
+' Only the members the program calls: it prints an image of the form (or its client area) as shown on
+' the screen through System.Drawing.Printing with the PrintAction and PrinterSettings it was given.
 Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing
 
     Public Class PrintForm
@@ -34,14 +34,15 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing
         End Property
 
         Public Sub Print(ByVal frm As Form, ByVal opt As PrintOption)
-            Dim img As New Bitmap(frm.Width, frm.Height)
-            frm.DrawToBitmap(img, New Rectangle(0, 0, frm.Width, frm.Height))
-            If opt = PrintOption.ClientAreaOnly Then
-                Dim org As Point = frm.PointToScreen(Point.Empty)
-                Dim area As New Rectangle(org.X - frm.Left, org.Y - frm.Top, frm.ClientSize.Width, frm.ClientSize.Height)
-                area.Intersect(New Rectangle(0, 0, img.Width, img.Height))
-                img = img.Clone(area, img.PixelFormat)
-            End If
+            ' The image is taken from the screen (Mono's DrawToBitmap leaves out the child controls),
+            ' after pending paints, so changes made just before (a list hidden, a menu closed) show.
+            Application.DoEvents()
+            Dim area As Rectangle = frm.Bounds
+            If opt = PrintOption.ClientAreaOnly Then area = frm.RectangleToScreen(frm.ClientRectangle)
+            Dim img As New Bitmap(area.Width, area.Height)
+            Using g As Graphics = Graphics.FromImage(img)
+                g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+            End Using
             Using doc As New Drawing.Printing.PrintDocument
                 doc.DocumentName = DocumentName
                 doc.PrinterSettings = PrinterSettings
@@ -51,7 +52,9 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing
                     doc.PrinterSettings.PrintFileName = PrintFileName
                 End If
                 AddHandler doc.PrintPage, Sub(s As Object, e As Drawing.Printing.PrintPageEventArgs)
-                                              e.Graphics.DrawImage(img, e.MarginBounds.Location)
+                                              ' A form larger than the margins is scaled down to fit the page.
+                                              Dim fit As Single = Math.Min(1, Math.Min(e.MarginBounds.Width / img.Width, e.MarginBounds.Height / img.Height))
+                                              e.Graphics.DrawImage(img, e.MarginBounds.X, e.MarginBounds.Y, img.Width * fit, img.Height * fit)
                                           End Sub
                 doc.Print()
             End Using
