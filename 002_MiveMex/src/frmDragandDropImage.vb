@@ -170,7 +170,7 @@ Public Class frmDragandDropImage
             ' intctltops holds the label top and the picture top.
             ReDim Preserve intctltops(UBound(intctltops) + 1)
             ' Paths in ImgPathType1 are relative to the application folder.
-            PicboxQuestion.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\" & rs.Item("ImgPathType1"))
+            PicboxQuestion.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/" & rs.Item("ImgPathType1"))
             PicboxQuestion.SizeMode = PictureBoxSizeMode.AutoSize
             PicboxQuestion.Top = lblQuestion.Top + lblQuestion.Height + 25
             intctltops(UBound(intctltops)) = PicboxQuestion.Top

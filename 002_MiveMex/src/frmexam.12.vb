@@ -213,7 +213,7 @@ Partial Public Class frmexam
                     butsimulator.Visible = True
                 Else
                     pictestletques.Visible = True
-                    path = My.Application.Info.DirectoryPath & "\" & strexhibitpath
+                    path = My.Application.Info.DirectoryPath & "/" & strexhibitpath
                     ' The image is loaded before AutoSize and positioning, so the picture box is
                     ' sized to that image.
                     pictestletques.Load(path)

@@ -83,7 +83,7 @@ Partial Public Class frmexam
             ' while in full screen, so Escape has an effect only in that mode.
             If picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg" Then
                 picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-                picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+                picfullscreen.Load(My.Application.Info.DirectoryPath & "/fullscreen.jpg")
                 proctosetdefvalues()
                 gstrscreenmode = "normalscreen"
                 ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
@@ -167,17 +167,17 @@ Partial Public Class frmexam
 
         If gstrfontcolor = "black" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/togglewhite.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_whitetoblack()
         ElseIf gstrfontcolor = "snow" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/toggleblack.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         ElseIf gstrfontcolor = "" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/toggleblack.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         End If
@@ -185,18 +185,18 @@ Partial Public Class frmexam
 
         If gstrscreenmode = "fullscreen" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/normalscreen.jpg")
             ToolTip1.SetToolTip(picfullscreen, "Normal Screen Mode")
             simsubqtyp = Me.Text
             proctosetscreenforfullmode()
         ElseIf gstrscreenmode = "normalscreen" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/fullscreen.jpg")
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         ElseIf gstrscreenmode = "" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/fullscreen.jpg")
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         End If
@@ -211,17 +211,17 @@ Partial Public Class frmexam
 
         If gstrfontcolor = "snow" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/toggleblack.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         ElseIf gstrfontcolor = "black" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/togglewhite.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_whitetoblack()
         ElseIf gstrfontcolor = "" Then
             pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Load(My.Application.Info.DirectoryPath & "/toggleblack.jpg")
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         End If
@@ -229,18 +229,18 @@ Partial Public Class frmexam
 
         If gstrscreenmode = "fullscreen" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/normalscreen.jpg")
             ToolTip1.SetToolTip(picfullscreen, "Normal Screen Mode")
             simsubqtyp = Me.Text
             proctosetscreenforfullmode()
         ElseIf gstrscreenmode = "normalscreen" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/fullscreen.jpg")
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         ElseIf gstrscreenmode = "" Then
             picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Load(My.Application.Info.DirectoryPath & "/fullscreen.jpg")
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         End If

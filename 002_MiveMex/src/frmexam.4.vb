@@ -354,7 +354,7 @@ Partial Public Class frmexam
             qid = dtrqans(0)
             strscmq = dtrqans(1)
             nooftestqus = dtrqans(2)
-            pictescmq = Image.FromFile(My.Application.Info.DirectoryPath & "\" & dtrqans(3))
+            pictescmq = Image.FromFile(My.Application.Info.DirectoryPath & "/" & dtrqans(3))
         End If
         dtrqans.Close()
         pictestletques.Visible = True

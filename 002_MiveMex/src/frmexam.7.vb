@@ -534,7 +534,7 @@ Partial Public Class frmexam
         ' the question has no note.
         If rstusernotes.HasRows Then
             If rstusernotes(0) <> "NA" Then
-                butnotes.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\correct.gif")
+                butnotes.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/correct.gif")
                 butnotes.ImageAlign = ContentAlignment.MiddleRight
 
             Else
