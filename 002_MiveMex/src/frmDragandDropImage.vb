@@ -600,6 +600,9 @@ l3:
 
     Private Sub butexhibit_Click(sender As Object, e As EventArgs) Handles butexhibit.Click
 
+        Dim frmexh As New frmexhibit
+        frmexh.exhibitpath = conf_file
+        frmexh.Show()
     End Sub
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
         Me.Close()

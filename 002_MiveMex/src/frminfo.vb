@@ -1,3 +1,2 @@
 Public Class frminfo
-    Inherits System.Windows.Forms.Form
 End Class

@@ -619,6 +619,9 @@ Public Class frmsimlet
 
     Private Sub butsimuexhibit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butsimuexhibit.Click
 
+        Dim frmexh As New frmexhibit
+        frmexh.exhibitpath = expconf
+        frmexh.Show()
     End Sub
     Private Sub vscrsimletinstr_Scroll_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
 

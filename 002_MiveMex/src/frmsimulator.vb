@@ -582,6 +582,9 @@ Public Class frmsimulator
     End Sub
 
     Private Sub butexhibit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butexhibit.Click
+        Dim frmexh As New frmexhibit
+        frmexh.exhibitpath = expconf
+        frmexh.Show()
     End Sub
 
     Private Sub butsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butsave.Click
