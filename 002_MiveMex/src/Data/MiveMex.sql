@@ -403,7 +403,7 @@ INSERT INTO Testlet_ScAns VALUES (3, '172.20.6.1', 12, 3, 0, 0);
 INSERT INTO Testlet_ScAns VALUES (4, '172.20.5.254', 12, 3, 1, 0);
 
 -- Simlets (SML).
-INSERT INTO Simlet_Mqus VALUES (4, 'Router R1 has interface GigabitEthernet0/0 with address 10.1.1.1/24 and interface GigabitEthernet0/1 with address 10.2.2.1/24. A static route sends traffic for 172.16.0.0/16 to next hop 10.2.2.2.', 'NA', 2);
+INSERT INTO Simlet_Mqus VALUES (4, 'Router R1 has interface GigabitEthernet0/0 with address 10.1.1.1/24 and interface GigabitEthernet0/1 with address 10.2.2.1/24. A static route sends traffic for 172.16.0.0/16 to next hop 10.2.2.2.', 'exhibit1.jpg', 2);
 INSERT INTO Simlet_Mqus VALUES (13, 'Switch SW1 has VLAN 10 (Sales) on ports Fa0/1 to Fa0/12 and VLAN 20 (Support) on ports Fa0/13 to Fa0/24. Port Gi0/1 is an 802.1Q trunk to the router.', 'NA', 2);
 
 INSERT INTO Simlet_SubQus VALUES (4, 1, 'Which next hop does R1 use for a packet to 172.16.5.9?', 'S', 0);
@@ -425,7 +425,7 @@ INSERT INTO Simlet_Ans VALUES (2, 'VLAN 20', 13, 2, 1, 0);
 INSERT INTO Simlet_Ans VALUES (3, 'VLAN 30', 13, 2, 0, 0);
 
 -- Simulator (SIM): a command counts as typed when a saved line reads DevName, CmdPmt, Command.
-INSERT INTO Simulator_Confpath VALUES (5, 'On router R1, enter privileged EXEC mode and display a brief summary of the interface status.', 'NA', 'NA');
+INSERT INTO Simulator_Confpath VALUES (5, 'On router R1, enter privileged EXEC mode and display a brief summary of the interface status.', 'exhibit1.jpg', 'NA');
 INSERT INTO Simulator_Confpath VALUES (14, 'On router R2, enter privileged EXEC mode and save the running configuration to the startup configuration.', 'NA', 'NA');
 
 INSERT INTO Simulator_commands VALUES (1, 5, 'enable', '>', 'R1', 'NA', '#', 'NA', 'NA', 'NA', 'NA', 0);
@@ -435,7 +435,7 @@ INSERT INTO Simulator_commands VALUES (4, 14, 'copy running-config startup-confi
 
 -- Drag and drop onto an image (DT1): placeholder i is coordinates row i and AnsSrNo i. Its
 -- correct option is that row itself (Dispcoranssrno = AnsSrNo). Rows with 0 are distractors.
-INSERT INTO Type1ImagePath VALUES (6, 'Drag the correct device onto each placeholder. The left box marks the device that links the office LAN to the Internet, and the right box marks the device that connects the PCs inside the LAN.', 'dt1image1.jpg', 'NA');
+INSERT INTO Type1ImagePath VALUES (6, 'Drag the correct device onto each placeholder. The left box marks the device that links the office LAN to the Internet, and the right box marks the device that connects the PCs inside the LAN.', 'dt1image1.jpg', 'exhibit1.jpg');
 INSERT INTO Type1ImagePath VALUES (15, 'Drag the correct protocol onto each placeholder. The first box marks the protocol that resolves host names to IP addresses, the second the protocol that resolves IP addresses to MAC addresses and the third the protocol that assigns IP addresses.', 'dt1image2.jpg', 'NA');
 
 INSERT INTO coordinates VALUES (6, 1, 'Label', 1, 130, 40, 120, 30);
