@@ -838,7 +838,7 @@ Public Class frmmode
 
             frmexam.Show()
 
-            Me.Dispose(False)
+            Me.Dispose()
 
 
         ElseIf i = noofexams And rdobookmarkexam.Checked = True Then
@@ -876,7 +876,7 @@ Public Class frmmode
 
             frmexam.Show()
 
-            Me.Dispose(False)
+            Me.Dispose()
 
         ElseIf i = noofexams And rdoincorquesexam.Checked = True Then
 
@@ -911,7 +911,7 @@ Public Class frmmode
 
             frmexam.Show()
 
-            Me.Dispose(False)
+            Me.Dispose()
 
         Else
 
@@ -931,7 +931,7 @@ Public Class frmmode
 
                     frmexam.Show()
 
-                    Me.Dispose(False)
+                    Me.Dispose()
                 End If
             Next
 
@@ -1108,7 +1108,7 @@ Public Class frmmode
 
         frmexam.Show()
 
-        Me.Dispose(False)
+        Me.Dispose()
 
     End Sub
 
@@ -1379,7 +1379,7 @@ Public Class frmmode
 
             frm.Show()
 
-            Me.Dispose(False)
+            Me.Dispose()
 
         End If
 
