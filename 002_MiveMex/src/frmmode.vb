@@ -838,7 +838,7 @@ Public Class frmmode
 
             frmexam.Show()
 
-            Me.Dispose()
+            Me.Dispose(False)
 
 
         ElseIf i = noofexams And rdobookmarkexam.Checked = True Then
@@ -876,7 +876,7 @@ Public Class frmmode
 
             frmexam.Show()
 
-            Me.Dispose()
+            Me.Dispose(False)
 
         ElseIf i = noofexams And rdoincorquesexam.Checked = True Then
 
@@ -911,7 +911,7 @@ Public Class frmmode
 
             frmexam.Show()
 
-            Me.Dispose()
+            Me.Dispose(False)
 
         Else
 
@@ -931,7 +931,7 @@ Public Class frmmode
 
                     frmexam.Show()
 
-                    Me.Dispose()
+                    Me.Dispose(False)
                 End If
             Next
 
@@ -1108,7 +1108,7 @@ Public Class frmmode
 
         frmexam.Show()
 
-        Me.Dispose()
+        Me.Dispose(False)
 
     End Sub
 
@@ -1379,7 +1379,7 @@ Public Class frmmode
 
             frm.Show()
 
-            Me.Dispose()
+            Me.Dispose(False)
 
         End If
 

@@ -94,7 +94,7 @@ Public Class frmsavedres
         Dim frmmod As New frmmode
         frmmod.Activate()
         Me.Close()
-        Me.Dispose()
+        Me.Dispose(False)
 
     End Sub
 
