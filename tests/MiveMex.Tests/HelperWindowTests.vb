@@ -17,18 +17,8 @@ Public Class HelperWindowTests
 
     ''' <summary>Runs action; once a form of type T shows (modal ones too), runs inside on it.</summary>
     Private Sub WithDialog(Of T As Form)(ByVal action As Action, ByVal inside As Action(Of T))
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim frm As T = OpenForm(Of T)()
-                                 If frm IsNot Nothing AndAlso frm.Visible Then
-                                     tmr.Stop()
-                                     inside(frm)
-                                 End If
-                             End Sub
-        tmr.Start()
+        OnOpen(inside)
         action()
-        tmr.Stop()
-        tmr.Dispose()
     End Sub
 
     <Fact>
