@@ -1,5 +1,8 @@
 ''' <summary>Drives a modal dialog: once a visible form of type T is open, act runs on it (from a timer, as a person would).</summary>
 Friend Module Dialogs
+    ''' <summary>The timers still waiting for their dialog; CloseAll stops them so none acts in a later test.</summary>
+    Friend ReadOnly Waiting As New List(Of Timer)
+
     Friend Sub OnOpen(Of T As Form)(ByVal act As Action(Of T))
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
@@ -9,6 +12,7 @@ Friend Module Dialogs
                                  tmr.Dispose()
                                  act(frm)
                              End Sub
+        Waiting.Add(tmr)
         tmr.Start()
     End Sub
 

@@ -64,11 +64,19 @@ Public Module TestSupport
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
     End Function
 
-    ''' <summary>Closes every open form without their closing prompts, so each test starts clean.</summary>
+    ''' <summary>
+    ''' Closes every open form without their closing prompts and clears the session flags, so each
+    ''' test starts clean whatever ran before it.
+    ''' </summary>
     Public Sub CloseAll()
+        Waiting.ForEach(Sub(tmr) tmr.Dispose())
+        Waiting.Clear()
         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             frm.Dispose()
         Next
         Application.DoEvents()
+        For Each fld In GetType(modcon).GetFields().Where(Function(f) f.FieldType Is GetType(Boolean))
+            fld.SetValue(Nothing, False)
+        Next
     End Sub
 End Module
