@@ -523,7 +523,7 @@ Partial Public Class frmexam
         butnotes.Image = Nothing
 
     End Sub
-    Private Sub fetch_usernotes()
+    Friend Sub fetch_usernotes()
         Dim cmdusernotes As OleDbCommand
         Dim rstusernotes As OleDbDataReader
 

@@ -56,16 +56,16 @@ Public Class frmgrade
         lblpercentage.Text = intpercent & " %"
         lblresult.Text = If(intscore >= intpassscore, "Pass", "Fail")
         If gblnExamMode And Not gblnResOpen And Not blnsaved Then
-            save_result(intscore, intpassscore, intmaxscore, intpercent)
+            save_result(questions, intscore, intpassscore, intmaxscore, intpercent)
             blnsaved = True
         End If
     End Sub
 
     ''' <summary>One ResultsBrief row (Muser_ResultsBrief for a multi-user) and its answers file in App_path()\results.</summary>
-    Private Sub save_result(ByVal intscore As Integer, ByVal intpassscore As Integer, ByVal intmaxscore As Integer, ByVal intpercent As Integer)
+    Private Sub save_result(ByVal questions As DataRowCollection, ByVal intscore As Integer, ByVal intpassscore As Integer, ByVal intmaxscore As Integer, ByVal intpercent As Integer)
         Dim strfile As String = "res" & Now.ToString("yyyyMMddHHmmssfff") & ".txt"
         Dim sw As New IO.StreamWriter(App_path() & "\results\" & strfile)
-        For Each ques As DataRow In grade_rows("SELECT QuestIds.QId, Questions.QType FROM QuestIds INNER JOIN Questions ON QuestIds.QId = Questions.QId ORDER BY QuestIds.[Index]")
+        For Each ques As DataRow In questions
             sw.WriteLine("qid:" & ques(0))
             sw.WriteLine("qtype:" & ques(1))
             ' The note is one line, and the reader keeps it only up to a ':'.

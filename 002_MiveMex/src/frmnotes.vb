@@ -26,12 +26,7 @@ Public Class frmnotes
         cmd.Parameters.AddWithValue("@notesfor_ques", strnote)
         cmd.Parameters.AddWithValue("@Qid", gintqid)
         cmd.ExecuteNonQuery()
-        ' The notes icon, as frmexam shows it on arriving at a question with a note.
-        If strnote <> "NA" Then
-            frmexam.butnotes.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/correct.gif")
-        Else
-            frmexam.butnotes.Image = Nothing
-        End If
+        frmexam.fetch_usernotes()
         Me.Close()
     End Sub
 

@@ -107,6 +107,8 @@ Public Module modcon
     ''' off. This keeps lbl as high as its text wrapped at MaximumSize.Width, also after its text or font changes.
     ''' </summary>
     Public Sub wraplabel(ByVal lbl As Label)
+        RemoveHandler lbl.TextChanged, AddressOf fitlabel
+        RemoveHandler lbl.FontChanged, AddressOf fitlabel
         AddHandler lbl.TextChanged, AddressOf fitlabel
         AddHandler lbl.FontChanged, AddressOf fitlabel
         fitlabel(lbl, EventArgs.Empty)
@@ -123,17 +125,7 @@ Public Module modcon
     End Sub
 
     Private Function read_qids(ByVal strsql As String, ByVal ParamArray values() As Object) As List(Of Integer)
-        Dim qids As New List(Of Integer)
-        Dim cmd As New OleDbCommand(strsql, con)
-        For Each value As Object In values
-            cmd.Parameters.AddWithValue("@p", value)
-        Next
-        Dim dr As OleDbDataReader = cmd.ExecuteReader()
-        Do While dr.Read()
-            qids.Add(CInt(dr.Item(0)))
-        Loop
-        dr.Close()
-        Return qids
+        Return grade_rows(strsql, values).Cast(Of DataRow)().Select(Function(row) CInt(row(0))).ToList()
     End Function
 
     Private Sub shuffle(ByVal ids As List(Of Integer))

@@ -47,21 +47,15 @@ Public Class ExamTests
     ''' <summary>Runs open, which shows a T modally, and work on that dialog while it is open.</summary>
     Private Sub InDialog(Of T As Form)(ByVal open As Action, ByVal work As Action(Of T))
         Dim failure As Exception = Nothing
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim dlg As T = OpenForm(Of T)()
-                                 If dlg Is Nothing OrElse Not dlg.Visible Then Exit Sub
-                                 tmr.Stop()
-                                 Try
-                                     work(dlg)
-                                 Catch ex As Exception
-                                     failure = ex
-                                     dlg.Close()
-                                 End Try
-                             End Sub
-        tmr.Start()
+        OnOpen(Of T)(Sub(dlg)
+                         Try
+                             work(dlg)
+                         Catch ex As Exception
+                             failure = ex
+                             dlg.Close()
+                         End Try
+                     End Sub)
         open()
-        tmr.Dispose()
         If failure IsNot Nothing Then Throw failure
     End Sub
 
