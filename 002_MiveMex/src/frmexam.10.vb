@@ -400,6 +400,7 @@ Partial Public Class frmexam
     Private Sub lblfeedback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblfeedback.Click
         Dim ffdb As New frmsendfeedback
         ffdb.ShowDialog()
+        ffdb.Dispose()
     End Sub
 
     ''' <summary>

@@ -734,6 +734,10 @@ CheckPoint:
         insert_bookmarktable()
 
         frmreview.ShowDialog()
+        ' The list may leave the question on screen or show another without its bookmark box and
+        ' notes icon, which were cleared above.
+        disp_bookmarkedques()
+        fetch_usernotes()
         ' Reapplies the colour scheme after the dialog closes, in case the dialog replaced the
         ' question.
         If panelques.BackColor = Color.Black Then

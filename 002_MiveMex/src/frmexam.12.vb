@@ -145,6 +145,7 @@ Partial Public Class frmexam
                 Dim objdragdrop As New frmDragandDropImage
                 objdragdrop.WindowState = mywindowstate
                 objdragdrop.ShowDialog()
+                objdragdrop.Dispose()
                 Me.Cursor = Cursors.Default
 
             Case "SIM1"

@@ -20,6 +20,10 @@ Public Class frmexamconf
     End Sub
 
     Private Sub butsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butsave.Click
+        ' Under Mono a box takes typed text only once it is validated: each box saves the number it shows.
+        For Each nud As NumericUpDown In New NumericUpDown() {nudexams, nudtime, nudpass}
+            If IsNumeric(nud.Text) Then nud.Value = Math.Min(Math.Max(CDec(nud.Text), nud.Minimum), nud.Maximum)
+        Next
         Dim cmd As New OleDbCommand("select count(*) from Questions", con)
         Dim dr As OleDbDataReader = cmd.ExecuteReader
         dr.Read()

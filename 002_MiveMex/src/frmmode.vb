@@ -192,6 +192,8 @@ Public Class frmmode
 
                 rdofinalexam.Enabled = False
 
+                panelselexam.Enabled = False
+
                 ' noofexams must be at least 1, because rdoexam(0) is checked here.
                 rdoexam(0).Checked = True
 
@@ -201,6 +203,8 @@ Public Class frmmode
                 Next
 
                 rdofinalexam.Enabled = True
+
+                panelselexam.Enabled = True
 
                 rdoexam(0).Checked = True
 
@@ -749,6 +753,7 @@ Public Class frmmode
 
             ' ShowDialog blocks, so Hide runs only after the configuration dialog closes.
             frm.ShowDialog()
+            frm.Dispose()
 
             Me.Hide()
 

@@ -92,6 +92,7 @@ Public Class frmmultiuserlogin
         Dim frmadmin As New frmadminlogin
         frmadmin.ShowDialog()
         frmadmin.StartPosition = FormStartPosition.CenterScreen
+        frmadmin.Dispose()
     End Sub
 
     Private Sub cbousername_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbousername.GotFocus
@@ -104,6 +105,7 @@ Public Class frmmultiuserlogin
         Dim frmadmin As New frmadminlogin
         frmadmin.ShowDialog()
         frmadmin.StartPosition = FormStartPosition.CenterScreen
+        frmadmin.Dispose()
     End Sub
 
     Private Sub frmmultiuserlogin_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing

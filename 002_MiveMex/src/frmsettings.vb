@@ -145,6 +145,7 @@ Public Class frmsettings
         Dim intcheckrecords As Integer = 0
         If rdocustques.Checked = True Then
             custdlg.ShowDialog()
+            custdlg.Dispose()
             txtstartfrom.ReadOnly = True
             txtnoofques.ReadOnly = True
             Dim objCmd As New OleDbCommand("select count(Qid) from Cust_Ques", con)
