@@ -46,13 +46,21 @@ Public Class ConfigTests
 
     <Fact>
     Public Sub SavedConfigurationRebuildsTheModeScreenAndTheNextExam()
+        Dim texts As New List(Of String)
+        Dim dialog As frmexamconf = Nothing
         Configure(Sub(conf)
-                      conf.nudexams.Value = 9
+                      dialog = conf
+                      conf.nudexams.Text = "40"
+                      texts.AddRange(Answering(DialogResult.OK, Sub() conf.butsave.PerformClick()))
+                      conf.nudexams.Text = "9"
                       conf.nudtime.Value = 5
                       conf.nudpass.Value = 60
                       conf.chkpause.Checked = False
-                      conf.butsave.PerformClick()
+                      texts.AddRange(Answering(DialogResult.OK, Sub() conf.butsave.PerformClick()))
+                      If conf.Visible Then conf.Close()
                   End Sub)
+        Assert.Equal({"Number of exams cannot be more than the number of questions (18)"}, texts)
+        Assert.Empty(dialog.OwnedForms)
         Assert.Equal(New Object() {9L, 2L, 5L, 60L, False}, Rows("SELECT Exams, NofQues, MaxTime, PassPercent, Pausetimerdef FROM AdminConfig")(0))
         Dim mode As frmmode = Application.OpenForms.OfType(Of frmmode)().Single(Function(f) f.Visible)
         Dim exams = mode.panelselexam.Controls.OfType(Of RadioButton)().Where(Function(r) r.Text.StartsWith("Exam")).ToList()

@@ -59,13 +59,28 @@ Public Class HelperWindowTests
     End Sub
 
     <Fact>
-    Public Sub UnansweredOnlyStartsAtTheFirstUnansweredQuestion()
+    Public Sub UnansweredOnlyStartsAtTheFirstUnansweredQuestionWithItsOwnBookmarkAndNote()
         Dim exam As frmexam = StartExam()
         rdomcsa(0).Checked = True
+        exam.butnext.PerformClick()
+        Dim second As String = exam.lblqid.Text
+        WithDialog(Of frmnotes)(Sub() exam.butnotes.PerformClick(),
+                                Sub(frm)
+                                    frm.txtnotes.Text = "unsure"
+                                    frm.butsave.PerformClick()
+                                End Sub)
+        exam.butprev.PerformClick()
+        Dim first As String = exam.lblqid.Text
+        exam.chkbookmarkques.Checked = True
         WithDialog(Of frmreview)(Sub() exam.butreview.PerformClick(), Sub(frm) frm.butunans.PerformClick())
         Assert.True(gblnrevunans)
         Assert.Equal(CStr(Rows("SELECT QId FROM QuestIds WHERE [Index] = 2")(0)(0)), exam.lblqid.Text)
+        Assert.Equal(second, exam.lblqid.Text)
         Assert.Equal("1 of 17", exam.lblqidslno.Text)
+        Assert.False(exam.chkbookmarkques.Checked)
+        Assert.NotNull(exam.butnotes.Image)
+        exam.butnext.PerformClick()
+        Assert.Equal({first}, Rows("SELECT QId FROM BookMarkExam").Select(Function(r) CStr(r(0))))
     End Sub
 
     <Fact>

@@ -45,15 +45,34 @@ Public Class ServerTests
     End Function
 
     <Fact>
-    Public Sub FeedbackArrivesWithItsFieldsAndTheReplyIsShown()
+    Public Sub FeedbackFromTheExamIsRefusedThenArrivesWithItsFieldsAndTheReplyIsShown()
         StartServer()
-        gintqid = 3
-        Dim exam As String = CStr(Rows("SELECT ExamName FROM AdminConfig")(0)(0))
-        Dim shown As List(Of String) = Feedback("ann@mail.example", "Answer B looks wrong")
-        Assert.Equal({"Feedback from ann@mail.example to question_feedback@practice-tests.example received: SE - " & exam & " : 3"}, shown)
+        Dim mode As New frmmode
+        mode.Show()
+        mode.butnext.PerformClick()
+        OpenForm(Of frmsettings)().butnext.PerformClick()
+        Dim exam As frmexam = OpenForm(Of frmexam)()
+        exam.butnext.PerformClick()
+        Dim shown As New List(Of String)
+        Dim dialog As frmsendfeedback = Nothing
+        OnOpen(Of frmsendfeedback)(Sub(frm)
+                                       dialog = frm
+                                       frm.txtfromadd.Text = "ann@mail"
+                                       frm.txtbody.Text = "Answer B looks wrong"
+                                       shown.AddRange(Answering(DialogResult.OK, Sub() frm.butsend.PerformClick()))
+                                       frm.txtfromadd.Text = "ann@mail.example"
+                                       shown.AddRange(Answering(DialogResult.OK, Sub() frm.butsend.PerformClick()))
+                                   End Sub)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(exam.lblfeedback, {EventArgs.Empty})
+        ' A message box still owned by the closed dialog ends the program when the runtime finalizes both.
+        Assert.Empty(dialog.OwnedForms)
+        exam.butnext.PerformClick()
+        Dim name As String = CStr(Rows("SELECT ExamName FROM AdminConfig")(0)(0))
+        Assert.Equal({"Please check the email id", "Feedback from ann@mail.example to question_feedback@practice-tests.example received: SE - " & name & " : 2"}, shown)
         Dim kept As String = File.ReadAllText(Path.Combine(folder, "Feedback.txt"))
         Assert.Contains("from: ann@mail.example" & vbLf & "to: question_feedback@practice-tests.example" & vbLf &
-                        "sub: SE - " & exam & " : 3" & vbLf & "body: Answer B looks wrong", kept)
+                        "sub: SE - " & name & " : 2" & vbLf & "body: Answer B looks wrong", kept)
+        Assert.Equal("3", exam.lblqid.Text)
     End Sub
 
     <Fact>
