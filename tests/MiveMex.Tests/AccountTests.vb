@@ -136,6 +136,26 @@ Public Class AccountTests
     End Sub
 
     <Fact>
+    Public Sub AMultiUserStartsExamTwoFromTheExamPanelWhichLearnModeGreys()
+        AddUser(1, "anna", "pw1")
+        Dim login As frmmultiuserlogin = MultiUserLogin()
+        login.cbousername.Text = "anna"
+        login.txtpasswd.Text = "pw1"
+        login.butenter.PerformClick()
+        Dim mode As frmmode = OpenForm(Of frmmode)()
+        Dim exam2 As RadioButton = mode.panelselexam.Controls.OfType(Of RadioButton)().First(Function(r) r.Text = "Exam2")
+        mode.rdoexammode.PerformClick()
+        Assert.True(exam2.Enabled)
+        Assert.True(mode.panelselexam.Controls.OfType(Of RadioButton)().First(Function(r) r.Text = "Final Exam").Enabled)
+        mode.rdolearnmode.PerformClick()
+        Assert.False(exam2.Enabled)
+        mode.rdoexammode.PerformClick()
+        exam2.PerformClick()
+        mode.butnext.PerformClick()
+        Assert.Equal(Enumerable.Range(10, 9), Rows("SELECT QId FROM QuestIds ORDER BY QId").Select(Function(r) CInt(r(0))))
+    End Sub
+
+    <Fact>
     Public Sub LogoutReturnsToTheFirstScreen()
         AddUser(1, "anna", "pw1")
         Dim login As frmmultiuserlogin = MultiUserLogin()
