@@ -24,6 +24,15 @@ Friend Module Dialogs
         Return OpenForm(Of frmmultiuserlogin)()
     End Function
 
+    ''' <summary>anna (pw1) logs in at the multi-user login; her mode screen.</summary>
+    Friend Function AnnaLogsIn() As frmmode
+        Dim login As frmmultiuserlogin = MultiUserLogin()
+        login.cbousername.Text = "anna"
+        login.txtpasswd.Text = "pw1"
+        login.butenter.PerformClick()
+        Return OpenForm(Of frmmode)()
+    End Function
+
     Friend Sub AddUser(ByVal candid As Integer, ByVal name As String, ByVal passwd As String)
         Rows("INSERT INTO multiuser_login (candid, candname, emailid, passwd) VALUES (?, ?, ?, ?)", candid, name, name & "@mail.com", passwd)
     End Sub
@@ -124,11 +133,7 @@ Public Class AccountTests
         For Each name As String In {"anna", "bob", "anna"}
             Rows("INSERT INTO Muser_ResultsBrief (CandidateName, UserName, Email_id, FileName) VALUES (?, ?, ?, ?)", name, name, name & "@mail.com", name)
         Next
-        Dim login As frmmultiuserlogin = MultiUserLogin()
-        login.cbousername.Text = "anna"
-        login.txtpasswd.Text = "pw1"
-        login.butenter.PerformClick()
-        Dim mode As frmmode = OpenForm(Of frmmode)()
+        Dim mode As frmmode = AnnaLogsIn()
         mode.rdoprevreport.Checked = True
         mode.butnext.PerformClick()
         Dim grid As DataGridView = OpenForm(Of frmcandresults)().dgcandres
@@ -138,11 +143,7 @@ Public Class AccountTests
     <Fact>
     Public Sub AMultiUserStartsExamTwoFromTheExamPanelWhichLearnModeGreys()
         AddUser(1, "anna", "pw1")
-        Dim login As frmmultiuserlogin = MultiUserLogin()
-        login.cbousername.Text = "anna"
-        login.txtpasswd.Text = "pw1"
-        login.butenter.PerformClick()
-        Dim mode As frmmode = OpenForm(Of frmmode)()
+        Dim mode As frmmode = AnnaLogsIn()
         Dim exam2 As RadioButton = mode.panelselexam.Controls.OfType(Of RadioButton)().First(Function(r) r.Text = "Exam2")
         mode.rdoexammode.PerformClick()
         Assert.True(exam2.Enabled)
@@ -158,11 +159,7 @@ Public Class AccountTests
     <Fact>
     Public Sub LogoutReturnsToTheFirstScreen()
         AddUser(1, "anna", "pw1")
-        Dim login As frmmultiuserlogin = MultiUserLogin()
-        login.cbousername.Text = "anna"
-        login.txtpasswd.Text = "pw1"
-        login.butenter.PerformClick()
-        OpenForm(Of frmmode)().mnulogout.PerformClick()
+        AnnaLogsIn().mnulogout.PerformClick()
         Assert.Null(OpenForm(Of frmmode)())
         Assert.True(OpenForm(Of frmsingleuser)().Visible)
     End Sub
