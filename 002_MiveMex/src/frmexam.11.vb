@@ -734,8 +734,8 @@ CheckPoint:
         insert_bookmarktable()
 
         frmreview.ShowDialog()
-        ' The list may leave the question on screen or show another without its bookmark box and
-        ' notes icon, which were cleared above.
+        ' Whichever question the list leaves on screen gets its own bookmark box and notes icon (the
+        ' icon was cleared above).
         disp_bookmarkedques()
         fetch_usernotes()
         ' Reapplies the colour scheme after the dialog closes, in case the dialog replaced the
