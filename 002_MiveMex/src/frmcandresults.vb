@@ -38,7 +38,7 @@ Public Class frmcandresults
 
         Dim ctr As Integer
         strselect = gstrsuser
-        Dim da As New OleDbDataAdapter("SELECT Index,CandidateName FROM ResultsBrief where UserName = ? order by Index ", con)
+        Dim da As New OleDbDataAdapter("SELECT [Index],CandidateName FROM ResultsBrief where UserName = ? order by [Index] ", con)
         da.SelectCommand.Parameters.AddWithValue("UserName", strselect)
 
         Dim ds As New DataSet()
@@ -64,7 +64,7 @@ Public Class frmcandresults
     End Sub
     Private Sub disp_muserdet()
 
-        Dim da As New OleDbDataAdapter("SELECT Index,CandidateName,Email_id FROM Muser_ResultsBrief where UserName=?", con)
+        Dim da As New OleDbDataAdapter("SELECT [Index],CandidateName,Email_id FROM Muser_ResultsBrief where UserName=?", con)
         da.SelectCommand.Parameters.AddWithValue("UserName", gstrmuser)
 
         Dim ctr As Integer

@@ -4,7 +4,7 @@ Public Class frmcustomizeques
     ''' category index), Category, Total Ques, Select No. of ques, Starting from, Select All.
     ''' </summary>
     Private Sub frmcustomizeques_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cmd As New OleDbCommand("select Index,CatName from Categories order by [Index]", con)
+        Dim cmd As New OleDbCommand("select [Index],CatName from Categories order by [Index]", con)
         Dim dr As OleDbDataReader = cmd.ExecuteReader
         Do While dr.Read
             cmd = New OleDbCommand("select count(Qid) from Questions where CatInd=?", con)

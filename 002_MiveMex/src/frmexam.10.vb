@@ -161,9 +161,6 @@ Partial Public Class frmexam
         ' Each option sits 5 px under the previous one, and the first sits 10 px under the
         ' question.
         If (strQuestType = "S") Or (strQuestType = "M") Then
-            If gblnrevbutclk = True Then
-                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
-            End If
             If strQuestType = "S" Then
                 For x = 0 To intansopt - 1
                     If x = 0 Then
@@ -203,6 +200,9 @@ Partial Public Class frmexam
                         End If
                     End If
                 Next x
+            End If
+            If gblnrevbutclk = True Then
+                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
             End If
         ElseIf strQuestType = "TL" Then
             ' The testlet question text and picture stack directly under the description with no

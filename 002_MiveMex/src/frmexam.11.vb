@@ -486,13 +486,12 @@ Partial Public Class frmexam
     End Sub
 
     ''' <summary>
-    ''' mblnExhClk is true only while the exhibit dialog is open. The title is assigned after the
-    ''' dialog has closed.
+    ''' mblnExhClk is true only while the exhibit dialog is open.
     ''' </summary>
     Private Sub butexhibit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         mblnExhClk = True
-        frmexhibit.ShowDialog()
         frmexhibit.Text = "Exhibit"
+        frmexhibit.ShowDialog()
         mblnExhClk = False
     End Sub
 
@@ -500,8 +499,9 @@ Partial Public Class frmexam
         mblnFlashClk = True
         ' A new flash card form is created on every click.
         Dim frmflash = New frmsimletflashcard
-        frmflash.ShowDialog()
         frmflash.Text = "Flash Card"
+        frmflash.ShowDialog()
+        frmflash.Dispose()
 
     End Sub
 
@@ -509,6 +509,7 @@ Partial Public Class frmexam
     Private Sub butnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butnext.Click
         Dim CMD As OleDbCommand
         Dim rdCMD As OleDbDataReader
+        Dim blnretry As Boolean = False
 
         setdefaultin_navmode()
 
@@ -533,16 +534,18 @@ CheckPoint:
         ' The filters are checked in priority order: bookmarked, unanswered, incorrect, review
         ' button, then all questions. A plain review with no list flag set steps through incorrect
         ' questions only.
-        If gblnrevbookmarkques = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Bookmarked = Yes and [Index] > ? ORDER BY Index ", con)
+        If blnretry = True Then
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where [Index] > ? ORDER BY [Index] ", con)
+        ElseIf gblnrevbookmarkques = True Then
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Bookmarked = Yes and [Index] > ? ORDER BY [Index] ", con)
         ElseIf gblnrevunans = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Attempted = No and [Index] > ? ORDER BY Index ", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Attempted = No and [Index] > ? ORDER BY [Index] ", con)
         ElseIf gblnrevincorrectques = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] > ? ORDER BY Index ", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] > ? ORDER BY [Index] ", con)
         ElseIf gblnrevbutclk = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] > ? ORDER BY Index ", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] > ? ORDER BY [Index] ", con)
         Else
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where [Index] > ? ORDER BY Index ", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where [Index] > ? ORDER BY [Index] ", con)
         End If
         ' The parameter is the Index column value, not a QId, so paging follows the QuestIds
         ' ordering even when QIds are not sequential.
@@ -559,9 +562,9 @@ CheckPoint:
             procto_dispquesandansoption(rdCMD(0))
         Else
 
-            ' At the end of the list, the index is lowered by one and the whole step is repeated.
-            ' The "[Index] > ?" query then finds the current question again and redraws it, with
-            ' Next left disabled. For example, if the current Index is 12, the retry searches for
+            ' At the end of the list, the index is lowered by one and the whole step is repeated
+            ' with no filter, so the "[Index] > ?" query finds the current question again even when
+            ' it no longer matches the filter, and redraws it, with Next left disabled. For example, if the current Index is 12, the retry searches for
             ' Index > 11. mintrevquessno is lowered here and raised again on the retry, so the net
             ' change is zero.
             IntPrevQuestionId = mintCurQuesInd
@@ -571,6 +574,8 @@ CheckPoint:
             MsgBox("You are at the Last Question", MsgBoxStyle.Information, "Exam Questions")
             mintCurQuesInd = IntPrevQuestionId - 1
             mintrevquessno = mintrevquessno - 1
+            rdCMD.Close()
+            blnretry = True
             GoTo CheckPoint
         End If
 
@@ -608,6 +613,7 @@ CheckPoint:
     Private Sub butprev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butprev.Click
         Dim CMD As OleDbCommand
         Dim rdCMD As OleDbDataReader
+        Dim blnretry As Boolean = False
 
         setdefaultin_navmode()
 
@@ -628,16 +634,18 @@ CheckPoint:
         If gblnrevbutclk = False And gblnResOpen = False Then
             insertupdatetables(strQuestType)
         End If
-        If gblnrevbookmarkques = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Bookmarked=yes and [Index] < ? ORDER BY Index desc", con)
+        If blnretry = True Then
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where [Index] < ? ORDER BY [Index] desc", con)
+        ElseIf gblnrevbookmarkques = True Then
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Bookmarked=yes and [Index] < ? ORDER BY [Index] desc", con)
         ElseIf gblnrevunans = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Attempted = No and [Index] < ? ORDER BY Index desc", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Attempted = No and [Index] < ? ORDER BY [Index] desc", con)
         ElseIf gblnrevincorrectques = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] < ? ORDER BY Index desc", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] < ? ORDER BY [Index] desc", con)
         ElseIf gblnrevbutclk = True Then
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] < ? ORDER BY Index desc", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where Incorrect = Yes and [Index] < ? ORDER BY [Index] desc", con)
         Else
-            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where [Index] < ? ORDER BY Index desc", con)
+            CMD = New OleDbCommand("SELECT QId,[Index] FROM QuestIds where [Index] < ? ORDER BY [Index] desc", con)
         End If
         CMD.Parameters.AddWithValue("?", mintCurQuesInd)
 
@@ -652,7 +660,7 @@ CheckPoint:
         Else
 
             ' This mirrors the end-of-list handling in butnext_Click. The index is raised by one
-            ' so that "[Index] < ?" matches the current question again. For example, Index 1
+            ' so that the unfiltered "[Index] < ?" matches the current question again. For example, Index 1
             ' becomes 2, and the search for Index < 2 returns Index 1.
             IntPrevQuestionId = mintCurQuesInd
             butprev.Enabled = False
@@ -660,6 +668,8 @@ CheckPoint:
             MsgBox("You are at the First Question", MsgBoxStyle.Information, "Exam Questions")
             mintCurQuesInd += 1
             mintrevquessno = mintrevquessno + 1
+            rdCMD.Close()
+            blnretry = True
             GoTo CheckPoint
         End If
 

@@ -266,18 +266,18 @@ Partial Public Class frmexam
             ' colour set just before this call.
             If rdotemp2(0) <> 0 Then
                 If gblnResOpen = True Then
-                    If checksingtypeansin_resmode(intans) = False Then
+                    If checkmultipletypeansin_resmode(intans) = False Then
                         lblmcsaans(intcons).BackColor = Color.FromArgb(255, 106, 106)  'change color to red
                     Else
                         lblmcsaans(intcons).BackColor = Color.PaleGreen 'change color to green
                     End If
                 End If
-                ' This check runs after the result-mode check, so when both flags are set a
-                ' selected answer ends up red even if it was correct.
-                If gblnrevbutclk = True Then
+                ' In review mode a selected answer turns red only when it is wrong.
+                If gblnrevbutclk = True And checkmultipletypeansin_resmode(intans) = False Then
                     lblmcsaans(intcons).BackColor = Color.FromArgb(255, 106, 106) 'change color to red
                 End If
             End If
+            rdotemp2.Close()
             ' The index moves on for every answer row, selected or not, so it stays in step with
             ' the label index.
             intcons = intcons + 1
@@ -363,14 +363,13 @@ Partial Public Class frmexam
             rdotempans = cmdtempans.ExecuteReader()
             If rdotempans.HasRows = True Then
                 rdotempans.Read()
-                ' Only the lowest correct AnsId is compared, so a checkbox option is green only
-                ' when its AnsSel equals that one id.
-                cmdtempans = New OleDbCommand("select AnsId from Testlet_ScAns where Qid=? and SubQid=? and CorrectAns=Yes order by AnsId", con)
+                ' A checkbox option is green when its AnsSel is one of the correct AnsIds.
+                cmdtempans = New OleDbCommand("select AnsId from Testlet_ScAns where Qid=? and SubQid=? and CorrectAns=Yes and AnsId=?", con)
                 cmdtempans.Parameters.AddWithValue("?", gintqid)
                 cmdtempans.Parameters.AddWithValue("?", scsubqid)
+                cmdtempans.Parameters.AddWithValue("?", rdotempans(0))
                 rdocorrans = cmdtempans.ExecuteReader()
-                rdocorrans.Read()
-                If rdocorrans(0) <> rdotempans(0) Then
+                If rdocorrans.Read() = False Then
                     chktestsim(intcon).BackColor = Color.FromArgb(255, 106, 106)  ' change background color to red
                 Else
                     chktestsim(intcon).BackColor = Color.PaleGreen 'change the background color to green

@@ -458,8 +458,12 @@ Partial Public Class frmexam
 
             For lnii = 0 To UBound(modcon.chkmcma)
                 If lnii = 0 Then
-                    lblmcsaans(lnii).Top = lblmcsaques.Top + lblmcsaques.Height + 10
-                    chkmcma(lnii).Top = lblmcsaans(lnii).Top + 5
+                    If pictestletques.Visible = True Then
+                        lblmcsaans(lnii).Top = pictestletques.Top + pictestletques.Height + 10
+                    Else
+                        lblmcsaans(lnii).Top = lblmcsaques.Top + lblmcsaques.Height + 10
+                    End If
+                    chkmcma(lnii).Top = lblmcsaans(lnii).Top + 2
                 Else
                     lblmcsaans(lnii).Top = lblmcsaans(lnii - 1).Top + lblmcsaans(lnii - 1).Height + 5
                     chkmcma(lnii).Top = lblmcsaans(lnii).Top + 2

@@ -309,7 +309,7 @@ Partial Public Class frmexam
 
         ' Read's result is not checked, so an empty QuestIds table makes Item throw. CShort
         ' overflows for ids or indexes above 32767.
-        cmdgetques = New OleDbCommand("SELECT QId,Index FROM QuestIds ORDER BY Index ", con)
+        cmdgetques = New OleDbCommand("SELECT QId,[Index] FROM QuestIds ORDER BY [Index] ", con)
         drgetques = cmdgetques.ExecuteReader
 
         drgetques.Read()

@@ -19,7 +19,7 @@ Partial Public Class frmexam
         ' shqid.
         gintqid = shqid
 
-        Dim cmd As New OleDbCommand("SELECT Categories.CatName, Questions.QName, Questions.DiffLevel, Questions.QType,Questions.ExhibitPath,Questions.Expln FROM Categories INNER JOIN Questions ON Categories.Index = Questions.CatInd where Questions.QId = ?", con)
+        Dim cmd As New OleDbCommand("SELECT Categories.CatName, Questions.QName, Questions.DiffLevel, Questions.QType,Questions.ExhibitPath,Questions.Expln FROM Categories INNER JOIN Questions ON Categories.[Index] = Questions.CatInd where Questions.QId = ?", con)
         cmd.Parameters.AddWithValue("?", shqid)
         Dim dtrquest As OleDbDataReader
         dtrquest = cmd.ExecuteReader
@@ -358,6 +358,7 @@ Partial Public Class frmexam
         End If
         dtrqans.Close()
         pictestletques.Visible = True
+        If pictestletques.Image IsNot Nothing Then pictestletques.Image.Dispose()
         pictestletques.Image = pictescmq
         pictestletques.SizeMode = PictureBoxSizeMode.AutoSize
         lbltestletquesdes = New System.Windows.Forms.Label()
@@ -454,7 +455,7 @@ Partial Public Class frmexam
         Dim strdimnsimloq As String
         Dim intdisplen As Short
         panelques.Visible = True
-        Dim cmdsimulator As New OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.Index = Questions.CatInd where Questions.QId = ?", con)
+        Dim cmdsimulator As New OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.[Index] = Questions.CatInd where Questions.QId = ?", con)
         cmdsimulator.Parameters.AddWithValue("?", gintqid)
         Dim dtrsim As OleDbDataReader = cmdsimulator.ExecuteReader
 

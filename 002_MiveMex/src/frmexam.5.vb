@@ -99,15 +99,14 @@ Partial Public Class frmexam
                 If rdord.HasRows = True Then
                     rdord.Read()
                     modcon.chktestsim(i).CheckState = CheckState.Checked
-                    ' Same colouring rule as the single-select branch. Only the lowest correct
-                    ' AnsId is read, so each checked box is compared against that one id.
+                    ' Each checked box is green when its AnsSel is one of the correct AnsIds.
                     If gblnrevbutclk = True Or gblnResOpen = True Then
-                        rdinstatcmd = New OleDbCommand("select AnsId from Testlet_ScAns where Qid=? and SubQid=? and CorrectAns=Yes order by AnsId", con)
+                        rdinstatcmd = New OleDbCommand("select AnsId from Testlet_ScAns where Qid=? and SubQid=? and CorrectAns=Yes and AnsId=?", con)
                         rdinstatcmd.Parameters.AddWithValue("@Qid", gintqid)
                         rdinstatcmd.Parameters.AddWithValue("@SubQid", scsubqid)
+                        rdinstatcmd.Parameters.AddWithValue("@AnsId", rdord(0))
                         rdinstatrd = rdinstatcmd.ExecuteReader
-                        rdinstatrd.Read()
-                        If rdinstatrd(0) <> rdord(0) Then
+                        If rdinstatrd.Read() = False Then
                             modcon.chktestsim(i).BackColor = Color.FromArgb(255, 106, 106)
                         Else
                             modcon.chktestsim(i).BackColor = Color.PaleGreen
@@ -240,9 +239,9 @@ Partial Public Class frmexam
 
         Select Case strQuestType 'Find the Q Type
             Case "TL"
-                ' Answers are saved unless both the review and the result flags are True. The save
-                ' and clear run while scsubqid still holds the sub-question being left.
-                If gblnrevbutclk = False Or gblnResOpen = False Then
+                ' Answers are saved only when neither the review nor the result flag is set. The
+                ' save and clear run while scsubqid still holds the sub-question being left.
+                If gblnrevbutclk = False And gblnResOpen = False Then
                     save_Testlettypequesans()
                 End If
                 cleartestsimansoption_controls()
@@ -426,7 +425,7 @@ Partial Public Class frmexam
         Dim rstcmd As OleDbCommand
         Dim rstrd As OleDbDataReader
         populateSandMques() 'populate single and multiple question with options associated by running this subprocedure
-        rstcmd = New OleDbCommand("SELECT AnsId FROM AnsIds WHERE Qid = ? Order by Index ", con)
+        rstcmd = New OleDbCommand("SELECT AnsId FROM AnsIds WHERE Qid = ? Order by [Index] ", con)
         rstcmd.Parameters.AddWithValue("@Qid", gintqid)
         rstrd = rstcmd.ExecuteReader 'this query executes anyway if a possible answer to a single selection or multiple selection question
         Do While rstrd.Read 'runs till end of possible answers to single or multiple type of questions
@@ -443,7 +442,7 @@ Partial Public Class frmexam
         Dim rstcmd As OleDbCommand
         Dim rstrd As OleDbDataReader
         populateSandMques() 'populate single and multiple question with options associated by running this subprocedure
-        rstcmd = New OleDbCommand("SELECT AnsId FROM AnsIds WHERE Qid = ? Order by Index ", con)
+        rstcmd = New OleDbCommand("SELECT AnsId FROM AnsIds WHERE Qid = ? Order by [Index] ", con)
         rstcmd.Parameters.AddWithValue("@Qid", gintqid)
         rstrd = rstcmd.ExecuteReader 'this query executes anyway if a possible answer to a single selection or multiple selection question
         Do While rstrd.Read 'runs till end of possible answers to single or multiple type of questions

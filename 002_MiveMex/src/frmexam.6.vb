@@ -18,7 +18,7 @@ Partial Public Class frmexam
         Dim cmdlblcatandques As OleDb.OleDbCommand
         Dim rslblcatandques As OleDb.OleDbDataReader
 
-        cmdlblcatandques = New OleDb.OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.Index = Questions.CatInd where Questions.QId = " & gintqid, con)
+        cmdlblcatandques = New OleDb.OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.[Index] = Questions.CatInd where Questions.QId = " & gintqid, con)
         rslblcatandques = cmdlblcatandques.ExecuteReader
         rslblcatandques.Read()
         ' Only QName is used; CatName comes back with the join but is not shown.
@@ -68,7 +68,7 @@ Partial Public Class frmexam
         Dim rsenableorchk As OleDb.OleDbDataReader
 
         cmdescanscheck = New OleDb.OleDbCommand
-        cmdescanscheck = New OleDb.OleDbCommand("SELECT Answer,Index FROM Answers WHERE Index = " & shansind & " and Qid=" & shqqid, con)
+        cmdescanscheck = New OleDb.OleDbCommand("SELECT Answer,[Index] FROM Answers WHERE [Index] = " & shansind & " and Qid=" & shqqid, con)
         rsescanscheck = cmdescanscheck.ExecuteReader
         rsescanscheck.Read()
 
@@ -175,7 +175,7 @@ Partial Public Class frmexam
         Dim rsenableorchk As OleDb.OleDbDataReader
 
         cmdescanscheck = New OleDb.OleDbCommand
-        cmdescanscheck = New OleDb.OleDbCommand("SELECT Answer,Index FROM Answers WHERE Index = " & shansind & " and Qid=" & shqqid, con)
+        cmdescanscheck = New OleDb.OleDbCommand("SELECT Answer,[Index] FROM Answers WHERE [Index] = " & shansind & " and Qid=" & shqqid, con)
         rsescanscheck = cmdescanscheck.ExecuteReader
         rsescanscheck.Read()
 
@@ -265,7 +265,7 @@ Partial Public Class frmexam
         Dim cmdlblcatandques As OleDb.OleDbCommand
         Dim rslblcatandques As OleDb.OleDbDataReader
 
-        cmdlblcatandques = New OleDb.OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.Index = Questions.CatInd where Questions.QId = " & gintqid, con)
+        cmdlblcatandques = New OleDb.OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.[Index] = Questions.CatInd where Questions.QId = " & gintqid, con)
         rslblcatandques = cmdlblcatandques.ExecuteReader
 
         rslblcatandques.Read()
@@ -346,7 +346,7 @@ redorandur1:                Randomize()
                     Try
 
 
-                        cmdarrqespositions = New OleDb.OleDbCommand("Update DragNDrop set AnsRand =" & arrquespositions(i) & " where QID=" & gintqid & " and AnsSrno=" & i + 1 & "and Quesctlvisible=yes", con)
+                        cmdarrqespositions = New OleDb.OleDbCommand("Update DragNDrop set AnsRand =" & arrquespositions(i) & " where QID=" & gintqid & " and AnsSrno=" & i + 1 & " and Quesctlvisible=yes", con)
 
 
                         cmdarrqespositions.ExecuteNonQuery()
@@ -385,7 +385,7 @@ redorandur1:                Randomize()
             ' AnsRand is the AnsSrno whose question text goes in this slot, so labels follow the
             ' stored shuffle rather than table order.
             shQsno = rsqueschkStatus.Item("AnsRand")
-            cmdntobjrandans = New OleDb.OleDbCommand("select AnsSrno,Question from DragNDrop where AnsSrno=" & shQsno & "and QID=" & gintqid & " and Quesctlvisible=yes", con)
+            cmdntobjrandans = New OleDb.OleDbCommand("select AnsSrno,Question from DragNDrop where AnsSrno=" & shQsno & " and QID=" & gintqid & " and Quesctlvisible=yes", con)
             rsntobjrandans = cmdntobjrandans.ExecuteReader
             rsntobjrandans.Read()
             Dim str As String
@@ -505,10 +505,10 @@ redorandur1:                Randomize()
         Dim rsseldragtype2anstxt As OleDb.OleDbDataReader
         ' AnsSel holds the AnsSrNo of the question dropped on this row's answer; 0 means nothing
         ' was dropped.
-        cmdseldragtype2ans = New OleDb.OleDbCommand("select AnsSrNo,Question,AnsSel from DragNDrop where QID=" & gintqid & "and AnsSel<>0 order by AnsSrNo", con)
+        cmdseldragtype2ans = New OleDb.OleDbCommand("select AnsSrNo,Question,AnsSel from DragNDrop where QID=" & gintqid & " and AnsSel<>0 order by AnsSrNo", con)
         rsseldragtype2ans = cmdseldragtype2ans.ExecuteReader
         Do While rsseldragtype2ans.Read()
-            cmdseldragtype2anstxt = New OleDb.OleDbCommand("select Question from DragNDrop where QID=" & gintqid & "and AnsSrNo= " & rsseldragtype2ans(2), con)
+            cmdseldragtype2anstxt = New OleDb.OleDbCommand("select Question from DragNDrop where QID=" & gintqid & " and AnsSrNo= " & rsseldragtype2ans(2), con)
             rsseldragtype2anstxt = cmdseldragtype2anstxt.ExecuteReader
             If rsseldragtype2anstxt.HasRows Then
                 rsseldragtype2anstxt.Read()
@@ -538,7 +538,7 @@ redorandur1:                Randomize()
         cmdseldragtype2ans = New OleDb.OleDbCommand("select AnsSrNo,Question,AnsSel from DragNDrop where QID=" & gintqid & " order by AnsSrNo", con)
         rsseldragtype2ans = cmdseldragtype2ans.ExecuteReader
         Do While rsseldragtype2ans.Read()
-            cmdseldragtype2anstxt = New OleDb.OleDbCommand("select Question from DragNDrop where QID=" & gintqid & "and AnsSrNo= " & rsseldragtype2ans(2), con)
+            cmdseldragtype2anstxt = New OleDb.OleDbCommand("select Question from DragNDrop where QID=" & gintqid & " and AnsSrNo= " & rsseldragtype2ans(2), con)
             rsseldragtype2anstxt = cmdseldragtype2anstxt.ExecuteReader
             If rsseldragtype2anstxt.HasRows Then
                 rsseldragtype2anstxt.Read()

@@ -21,7 +21,7 @@ Partial Public Class frmexam
 
         ' OleDb binds ? parameters by position, so AddWithValue calls must follow the order of the
         ' ? marks. The parameter names are ignored.
-        cmdMCSquest = New OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.Index = Questions.CatInd where Questions.QId = ?", con)
+        cmdMCSquest = New OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.[Index] = Questions.CatInd where Questions.QId = ?", con)
         cmdMCSquest.Parameters.AddWithValue("@QId", gintqid)
         drmcsques = cmdMCSquest.ExecuteReader
         drmcsques.Read()
@@ -82,7 +82,7 @@ Partial Public Class frmexam
                     lbldragtype2qus(intqctlcount).Text = drDTques(1)
                     intqctlcount = intqctlcount + 1
                 Else
-                    lbldragtype2ans(intqctlcount).Visible = False
+                    lbldragtype2qus(intqctlcount).Visible = False
                 End If
             End While
 
@@ -140,9 +140,8 @@ Partial Public Class frmexam
         Dim strques As String = ""
         Dim stransel As String = ""
 
-        ' This reads every row for the question with no 'NA' filter. Row n fills target n in
-        ' AnsInd order.
-        cmdqansdragtype2 = New OleDbCommand("select AnsSel from DragNDrop1 where Qid=? order by AnsInd", con)
+        ' Only rows with an answer have a target. Row n fills target n in AnsInd order.
+        cmdqansdragtype2 = New OleDbCommand("select AnsSel from DragNDrop1 where Qid=? and Answer<>'NA' order by AnsInd", con)
         cmdqansdragtype2.Parameters.AddWithValue("@Qid", gintqid)
         rstansdragtype2 = cmdqansdragtype2.ExecuteReader
         intmaxans = 0
@@ -328,9 +327,10 @@ Partial Public Class frmexam
         End With
 
     End Sub
-    Private Sub lbldragtype2ans_dragleave(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub lbldragtype2ans_dragleave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' DragLeave carries no drag data: a target left empty goes back to grey.
         With CType(sender, Label)
-            If e.Effect = DragDropEffects.None Then
+            If .Text = "" Then
                 .BackColor = Color.LightGray
             End If
         End With
@@ -441,10 +441,10 @@ Partial Public Class frmexam
 
         ElseIf strQuestType = "DT2" Or strQuestType = "DT3" Then
             panelques.Controls.Remove(lblmcsaques)
-            For intcount = 0 To 9
+            For intcount = 0 To 11
                 panelques.Controls.Remove(lbldragtype2qus(intcount))
             Next
-            For intcount = 0 To 9
+            For intcount = 0 To 11
                 panelques.Controls.Remove(lbldragtype2ans(intcount))
             Next
 
@@ -535,6 +535,7 @@ Partial Public Class frmexam
         ' the question has no note.
         If rstusernotes.HasRows Then
             If rstusernotes(0) <> "NA" Then
+                If butnotes.Image IsNot Nothing Then butnotes.Image.Dispose()
                 butnotes.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/correct.gif")
                 butnotes.ImageAlign = ContentAlignment.MiddleRight
 

@@ -87,17 +87,27 @@ Partial Public Class frmexam
             score = 1
 
             While rd.Read()
-                ' Every correct option must have a nonzero AnsSel, or the score drops to 0. Wrong
-                ' options are never read here, so an extra selected option leaves the score at 1.
-                cmd = New OleDbCommand("select count(*) from Testlet_ScAns where Qid=" & gintqid & "and SubQid=" & scsubqid & " and AnsId= " & rd(0) & " and AnsSel<>0", con)
+                ' Every correct option must have a nonzero AnsSel, or the score drops to 0.
+                cmd = New OleDbCommand("select count(*) from Testlet_ScAns where Qid=" & gintqid & " and SubQid=" & scsubqid & " and AnsId= " & rd(0) & " and AnsSel<>0", con)
                 rd1 = cmd.ExecuteReader()
                 rd1.Read()
                 If rd1(0) = 0 Then
+                    rd1.Close()
                     score = 0
                     Exit While
                 End If
                 rd1.Close()
             End While
+            ' A selected wrong option also makes the answer wrong.
+            If score = 1 Then
+                cmd = New OleDbCommand("select count(*) from Testlet_ScAns where Qid=? and SubQid=? and CorrectAns=No and AnsSel<>0", con)
+                cmd.Parameters.AddWithValue("?", gintqid)
+                cmd.Parameters.AddWithValue("?", scsubqid)
+                rd1 = cmd.ExecuteReader()
+                rd1.Read()
+                If rd1(0) <> 0 Then score = 0
+                rd1.Close()
+            End If
 
             cmd = New OleDbCommand("update Testlet_ScsubQus set score=" & score & " where Qid=" & gintqid _
                         & " and SubQid=" & scsubqid, con)
@@ -179,17 +189,27 @@ Partial Public Class frmexam
             simscore = 1
 
             While rd.Read()
-                ' The same rule as testlets: every correct option must be selected, and extra
-                ' selections are not counted against the score.
-                cmd = New OleDbCommand("select count(*) from Simlet_Ans where Qid=" & gintqid & "and SubQid=" & simsubqid & " and AnsId= " & rd(0) & " and AnsSel<>0", con)
+                ' The same rule as testlets: every correct option must be selected, and no other.
+                cmd = New OleDbCommand("select count(*) from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid & " and AnsId= " & rd(0) & " and AnsSel<>0", con)
                 rd1 = cmd.ExecuteReader()
                 rd1.Read()
                 If rd1(0) = 0 Then
+                    rd1.Close()
                     simscore = 0
                     Exit While
                 End If
                 rd1.Close()
             End While
+            ' A selected wrong option also makes the answer wrong.
+            If simscore = 1 Then
+                cmd = New OleDbCommand("select count(*) from Simlet_Ans where Qid=? and SubQid=? and CorrectAns=No and AnsSel<>0", con)
+                cmd.Parameters.AddWithValue("?", gintqid)
+                cmd.Parameters.AddWithValue("?", simsubqid)
+                rd1 = cmd.ExecuteReader()
+                rd1.Read()
+                If rd1(0) <> 0 Then simscore = 0
+                rd1.Close()
+            End If
 
             cmd = New OleDbCommand("update Simlet_SubQus set score=" & simscore & " where Qid=" & gintqid _
                         & " and SubQid=" & simsubqid, con)
@@ -378,7 +398,7 @@ Partial Public Class frmexam
         Dim cmd As OleDbCommand
         Dim rd As OleDbDataReader
 
-        cmd = New OleDbCommand("SELECT Index FROM Answers where QId = " & gintqid & " and CorrectAns = yes", con)
+        cmd = New OleDbCommand("SELECT [Index] FROM Answers where QId = " & gintqid & " and CorrectAns = yes", con)
         rd = cmd.ExecuteReader()
 
         rd.Read()
@@ -400,7 +420,7 @@ Partial Public Class frmexam
         Dim rd As OleDbDataReader
 
         ' True only when anssel is one of the question's correct indexes.
-        cmd = New OleDbCommand("SELECT Index FROM Answers where QId = " & gintqid & " and CorrectAns = yes and Index=" & anssel, con)
+        cmd = New OleDbCommand("SELECT [Index] FROM Answers where QId = " & gintqid & " and CorrectAns = yes and [Index]=" & anssel, con)
         rd = cmd.ExecuteReader()
 
         If rd.HasRows Then

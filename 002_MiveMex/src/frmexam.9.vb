@@ -11,9 +11,6 @@ Partial Public Class frmexam
         Dim intreviewctr As Integer
 
         If strQuestType = "S" Or strQuestType = "M" Then
-            If gblnrevbutclk Then
-                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
-            End If
             If strQuestType = "S" Then
                 For intcount = 0 To intansopt - 1
                     If intcount = 0 Then
@@ -55,6 +52,9 @@ Partial Public Class frmexam
                         End If
                     End If
                 Next
+            End If
+            If gblnrevbutclk Then
+                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
             End If
         ElseIf strQuestType = "TL" Then
             lbltestletques.Top = lbltestletquesdes.Top + lbltestletquesdes.Height
@@ -217,6 +217,7 @@ Partial Public Class frmexam
                     proctoclose_openedform()
                 Else
                     mintExamMins = 59
+                    mintExamSec = 59
                 End If
             Else
                 mintExamSec = 59
@@ -324,13 +325,14 @@ Partial Public Class frmexam
         remove_controls(strQuestType)
         ' OLE DB matches "?" parameters by position, not by name, so the order of the parameters
         ' must follow the placeholders.
-        Dim qidcmd As New OleDb.OleDbCommand("SELECT QId FROM QuestIds where Index = ?", con)
+        Dim qidcmd As New OleDb.OleDbCommand("SELECT QId FROM QuestIds where [Index] = ?", con)
         qidcmd.Parameters.AddWithValue("@Index", intcurqid)
         Dim sqlqrdr As OleDb.OleDbDataReader = qidcmd.ExecuteReader()
         ' Expects a QuestIds row for intcurqid. The first row is read without checking the result
         ' of Read.
         sqlqrdr.Read()
         procto_dispquesandansoption(sqlqrdr.Item(0))
+        sqlqrdr.Close()
         lblqid.Text = gintqid 'Display correspondg qid
         disp_bookmarkedques()
         fetch_usernotes()
@@ -352,7 +354,7 @@ Partial Public Class frmexam
         End If
 
         sqlqrdr.Close()
-        qidcmd = New OleDb.OleDbCommand("select Index,Qid from QuestIds where Bookmarked=Yes order by Index ", con)
+        qidcmd = New OleDb.OleDbCommand("select [Index],Qid from QuestIds where Bookmarked=Yes order by [Index] ", con)
         sqlqrdr = qidcmd.ExecuteReader()
         Dim shtcurrqid As Short
         If sqlqrdr.HasRows Then 'Question list present
@@ -369,7 +371,8 @@ Partial Public Class frmexam
             gblnrevbookmarkques = False
             ' "select *" relies on the column order: Index is read from column 0 and QId from
             ' column 1. If QuestIds is empty, question id 0 is displayed.
-            qidcmd = New OleDb.OleDbCommand("select * from QuestIds order by Index ", con)
+            sqlqrdr.Close()
+            qidcmd = New OleDb.OleDbCommand("select * from QuestIds order by [Index] ", con)
             sqlqrdr = qidcmd.ExecuteReader()
             If sqlqrdr.HasRows Then 'Question list present
                 sqlqrdr.Read()
@@ -398,7 +401,7 @@ Partial Public Class frmexam
         End If
 
         sqlqrdr.Close()
-        qidcmd = New OleDb.OleDbCommand("select Index,Qid from QuestIds where Attempted = No order by Index ", con)
+        qidcmd = New OleDb.OleDbCommand("select [Index],Qid from QuestIds where Attempted = No order by [Index] ", con)
         sqlqrdr = qidcmd.ExecuteReader()
         Dim shtcurrqid As Short
         If sqlqrdr.HasRows Then 'Question list present
@@ -409,7 +412,8 @@ Partial Public Class frmexam
             sqlqrdr.Close()
 
         Else 'Question list not present
-            qidcmd = New OleDb.OleDbCommand("select * from QuestIds order by Index ", con)
+            sqlqrdr.Close()
+            qidcmd = New OleDb.OleDbCommand("select * from QuestIds order by [Index] ", con)
             sqlqrdr = qidcmd.ExecuteReader()
             If sqlqrdr.HasRows Then 'Question list present
                 sqlqrdr.Read()
@@ -468,7 +472,7 @@ Partial Public Class frmexam
         End If
 
         sqlqrdr.Close()
-        qidcmd = New OleDb.OleDbCommand("select Index,Qid from QuestIds where Incorrect = Yes order by Index ", con)
+        qidcmd = New OleDb.OleDbCommand("select [Index],Qid from QuestIds where Incorrect = Yes order by [Index] ", con)
         sqlqrdr = qidcmd.ExecuteReader()
         Dim shtcurrqid As Short
         If sqlqrdr.HasRows Then 'Question list present
@@ -479,7 +483,8 @@ Partial Public Class frmexam
             sqlqrdr.Close()
         Else 'Question list not present
             MsgBox("Incorrect answered questions are not available")
-            qidcmd = New OleDb.OleDbCommand("select * from QuestIds order by Index ", con)
+            sqlqrdr.Close()
+            qidcmd = New OleDb.OleDbCommand("select * from QuestIds order by [Index] ", con)
             sqlqrdr = qidcmd.ExecuteReader()
             If sqlqrdr.HasRows Then 'Question list present
                 sqlqrdr.Read()
@@ -496,7 +501,7 @@ Partial Public Class frmexam
             Else
                 If gblnrevbutclk Then
                     gblnrevbutclk = False
-                    Me.Dispose(False)
+                    Me.Dispose()
                     Call frmgrade.Show()
                     Exit Sub
                 End If

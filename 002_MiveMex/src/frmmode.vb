@@ -1307,7 +1307,7 @@ Public Class frmmode
         ' read below.
         remove_but()
 
-        Dim cmd As New OleDbCommand("select LearnMode,ExamMode,Exams FROM AdminConfig where Index = 1 ", con)
+        Dim cmd As New OleDbCommand("select LearnMode,ExamMode,Exams FROM AdminConfig where [Index] = 1 ", con)
 
         Dim dr As OleDbDataReader
 
@@ -1634,7 +1634,7 @@ Public Class frmmode
         ' Cust_Ques is emptied first, so Slno numbering restarts for each category on every load.
         cmd.ExecuteNonQuery()
 
-        cmd = New OleDbCommand("select Index,CatName from Categories order by [Index]", con)
+        cmd = New OleDbCommand("select [Index],CatName from Categories order by [Index]", con)
         dr = cmd.ExecuteReader()
 
         Do While dr.Read

@@ -45,7 +45,7 @@ Public Class frmsavedres
         intcid = gintcid
         If gblnmuser Then
 
-            adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,Percentage,Result FROM Muser_ResultsBrief where UserName = ? and [Index]=" & intcid & " order by Index ", con)
+            adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,Percentage,Result FROM Muser_ResultsBrief where UserName = ? and [Index]=" & intcid & " order by [Index] ", con)
             adp.SelectCommand.Parameters.AddWithValue("@UserName", If(strname, ""))
             adp.Fill(ds, "Muser_ResultsBrief")
             dgsavedres.DataSource = ds.Tables("Muser_ResultsBrief")
@@ -375,7 +375,7 @@ Public Class frmsavedres
 
         ' Marks one command as typed. delete_tableentry resets every command to No before a file
         ' is loaded.
-        cmd = New OleDb.OleDbCommand("UPDATE Simulator_Commands SET CmdTyped  = yes where QId = " & intQid & " and Index = " & intind, con)
+        cmd = New OleDb.OleDbCommand("UPDATE Simulator_Commands SET CmdTyped  = yes where QId = " & intQid & " and [Index] = " & intind, con)
         cmd.ExecuteNonQuery()
     End Sub
     Private Sub proctoinsert_dragdroptype2table(ByVal strnline As String)

@@ -363,7 +363,7 @@ Public Class frmsimlet
             ' rows scores 1.
             simletscore = 1
             Do While insimansrdr.Read()
-                getsimsubqsans = New OleDbCommand("select count(*) from Simlet_Ans where Qid=" & gintqid & "and SubQid=" & simsubqid & " and AnsId= " & insimansrdr(0) & " and AnsSel<>0", con)
+                getsimsubqsans = New OleDbCommand("select count(*) from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid & " and AnsId= " & insimansrdr(0) & " and AnsSel<>0", con)
                 insimsubqsansrdr = getsimsubqsans.ExecuteReader
                 insimsubqsansrdr.Read()
 

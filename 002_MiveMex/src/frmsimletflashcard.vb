@@ -15,9 +15,8 @@ Public Class frmsimletflashcard
         cmd.Parameters.AddWithValue("?", CInt(gintqid))
         Dim dtr As OleDbDataReader
         dtr = cmd.ExecuteReader()
-        dtr.Read()
-        ' A stored "NA" means no explanation, leaving the box empty.
-        If dtr(0) <> "NA" Then
+        ' No row, no explanation or a stored "NA" leaves the box empty.
+        If dtr.Read() AndAlso Not IsDBNull(dtr(0)) AndAlso dtr(0) <> "NA" Then
             txtexpln.Text = CStr(dtr(0))
         End If
         dtr.Close()

@@ -281,7 +281,7 @@ Public Class frmsimulator
 
             strCmdSplit = Split(strrealcmd, "<")
             If UBound(strCmdSplit) > 0 Then
-                con_simucmd = New OleDb.OleDbCommand("select CmdVal1,CmdVal2,CmdVal3,CmdVal4 from Simulator_commands where Qid=" & gintqid & "and [Index]=" & cmdind, con)
+                con_simucmd = New OleDb.OleDbCommand("select CmdVal1,CmdVal2,CmdVal3,CmdVal4 from Simulator_commands where Qid=" & gintqid & " and [Index]=" & cmdind, con)
                 rec_tmip = con_simucmd.ExecuteReader()
                 If rec_tmip.HasRows Then
                     rec_tmip.Read()
@@ -415,7 +415,7 @@ Public Class frmsimulator
         ' Builds the answer text: an opening line, then for each expected command in Index order,
         ' the device name and prompt, the command with placeholders filled in, and its Response
         ' unless that is 'NA'.
-        comm_simqueans = New OleDb.OleDbCommand("SELECT Index,Command,CmdPmt,DevName,Response FROM Simulator_commands WHERE QId = " & gintqid & " and Command<>'NA' ORDER BY Index  ", con)
+        comm_simqueans = New OleDb.OleDbCommand("SELECT [Index],Command,CmdPmt,DevName,Response FROM Simulator_commands WHERE QId = " & gintqid & " and Command<>'NA' ORDER BY [Index]  ", con)
         rec_simqueans = comm_simqueans.ExecuteReader
         While rec_simqueans.Read
 
@@ -436,7 +436,7 @@ Public Class frmsimulator
                     cmdvl4 = ""
                     Dim comm_inncmdpath As OleDb.OleDbCommand
                     Dim rec_inncmdpath As OleDb.OleDbDataReader
-                    comm_inncmdpath = New OleDb.OleDbCommand("SELECT CmdVal1,CmdVal2,CmdVal3,CmdVal4 FROM Simulator_commands WHERE Index = " & rec_simqueans("Index") & " and Qid=" & gintqid, con)
+                    comm_inncmdpath = New OleDb.OleDbCommand("SELECT CmdVal1,CmdVal2,CmdVal3,CmdVal4 FROM Simulator_commands WHERE [Index] = " & rec_simqueans("Index") & " and Qid=" & gintqid, con)
                     rec_inncmdpath = comm_inncmdpath.ExecuteReader
                     rec_inncmdpath.Read()
 
