@@ -18,6 +18,8 @@ Public Class frmDragandDropImage
     ''' the image 25 pixels below it; minimize changes nothing.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        ' The base handler lays the form out at its new size first, so the panels below have their new widths.
+        MyBase.WndProc(m)
         If m.Msg = WM_SIZE Then
             If m.WParam.ToInt64 = SIZE_MINIMIZED Then
             ElseIf m.WParam.ToInt64 = SIZE_MAXIMIZED Then
@@ -29,7 +31,6 @@ Public Class frmDragandDropImage
                 PicboxQuestion.Top = lblQuestion.Top + lblQuestion.Height + 25
             End If
         End If
-        MyBase.WndProc(m)
     End Sub
     ''' <summary>
     ''' Order matters here. setdefval sizes the tops arrays before disp_question writes to them, and
@@ -583,8 +584,8 @@ l3:
     End Sub
     Private Sub butexpln_Click(sender As Object, e As EventArgs) Handles butexpln.Click
         Dim frmhtml As New frmsimletflashcard
-        frmhtml.ShowDialog()
         frmhtml.Text = "Flash Card"
+        frmhtml.ShowDialog()
     End Sub
     Private Sub cmdReset_Click(sender As Object, e As EventArgs) Handles cmdReset.Click
         If MsgBox("Do you want to reset the answer?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub

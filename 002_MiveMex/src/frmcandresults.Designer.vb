@@ -52,6 +52,7 @@ Partial Class frmcandresults
         Me.dgcandres.Location = New System.Drawing.Point(30, 39)
         Me.dgcandres.Name = "dgcandres"
         Me.dgcandres.ReadOnly = True
+        Me.dgcandres.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgcandres.Size = New System.Drawing.Size(492, 168)
         Me.dgcandres.TabIndex = 1
         '

@@ -35,7 +35,7 @@ Public Class frmcreateuseracount
         cmd.Parameters.AddWithValue("@candid", t1)
         cmd.Parameters.AddWithValue("@candname", candname)
         cmd.Parameters.AddWithValue("@emailid", emailid)
-        cmd.Parameters.AddWithValue("@passwd", passwd)
+        cmd.Parameters.AddWithValue("@passwd", hash_passwd(passwd))
         cmd.ExecuteNonQuery()
         Dim i As Short
         i = MsgBox("User account created successfully" & vbCrLf & "Do you want to create one more user account?", MsgBoxStyle.YesNo)

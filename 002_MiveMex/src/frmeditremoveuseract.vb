@@ -71,6 +71,8 @@ Public Class frmeditremoveuseract
                 Exit Sub
             End If
             passwd = CStr(dgeditremuseract.Rows(i).Cells(3).Value)
+            ' The grid holds the stored hash; a password typed over it is hashed before it is kept.
+            If passwd <> CStr(CType(dgeditremuseract.Rows(i).DataBoundItem, DataRowView).Row(3, DataRowVersion.Original)) Then passwd = hash_passwd(passwd)
             cmd = New OleDbCommand("update multiuser_login set candname=?, emailid=?,passwd=? where candid=?", modcon.con)
             cmd.Parameters.AddWithValue("@candname", cantname)
             cmd.Parameters.AddWithValue("@emailid", emailid)
@@ -97,7 +99,8 @@ Public Class frmeditremoveuseract
             Exit Sub
         End If
 
-        For i = 0 To dgeditremuseract.Rows.Count - 1
+        ' From the last row up, so removing row i moves none of the rows still to be checked.
+        For i = dgeditremuseract.Rows.Count - 1 To 0 Step -1
             If i < dgeditremuseract.Rows.Count Then
                 If dgeditremuseract.Rows(i).Selected Then
                     j = dgeditremuseract.CurrentRow.Index
@@ -106,7 +109,7 @@ Public Class frmeditremoveuseract
                     cmd.Parameters.AddWithValue("@candid", dgeditremuseract.Rows(i).Cells(0).Value)
 
                     cmd.ExecuteNonQuery()
-                    dgeditremuseract.Rows.Remove(dgeditremuseract.CurrentRow)
+                    dgeditremuseract.Rows.Remove(dgeditremuseract.Rows(i))
                 End If
             End If
         Next i

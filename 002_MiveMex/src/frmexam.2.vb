@@ -14,6 +14,8 @@ Partial Public Class frmexam
     ''' carries on.
     ''' </summary>
     Protected Overloads Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        ' The base handler lays the form out at its new size first, so the panels below have their new widths.
+        MyBase.WndProc(m)
         'WM_SIZE notification constant and its size types from winuser.h'
         Const WM_SIZE As Integer = &H5
         Const SIZE_RESTORED As Integer = 0
@@ -70,7 +72,6 @@ Partial Public Class frmexam
 
             End If
         End If
-        MyBase.WndProc(m)
 
     End Sub
 

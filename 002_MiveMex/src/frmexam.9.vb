@@ -501,7 +501,7 @@ Partial Public Class frmexam
             Else
                 If gblnrevbutclk Then
                     gblnrevbutclk = False
-                    Me.Dispose()
+                    Me.Dispose(False)
                     Call frmgrade.Show()
                     Exit Sub
                 End If

@@ -585,7 +585,7 @@ Partial Class frmmode
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "D:\QuadeRen\MiveMex\bin\Debug\Help\Examsim.chm"
+        Me.HelpProvider1.HelpNamespace = My.Application.Info.DirectoryPath & "\Help\Examsim.chm"
         '
         'butnext
         '

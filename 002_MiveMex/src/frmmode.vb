@@ -118,6 +118,7 @@ Public Class frmmode
         ' checking for the no of questions
 
         noofexams = dr.Item(4)
+        dr.Close()
 
         ' Builds the exam buttons and menu items from the count just read. Every later enable or
         ' disable step indexes into them.
@@ -726,6 +727,7 @@ Public Class frmmode
             gintExamTime = dr.Item(2)
             gstrexamcode = dr.Item(6)
         End If
+        dr.Close()
 
 
         Dim strCurrentDate As String
@@ -1281,11 +1283,13 @@ Public Class frmmode
     End Function
 
     ''' <summary>
-    ''' Takes the dynamic controls off the panel so createradiobut_forexams can rebuild them for a
-    ''' new exam count.
+    ''' Takes the dynamic controls off the panel, and the exam items off the Exam Mode menu, so
+    ''' createradiobut_forexams can rebuild them for a new exam count.
     ''' </summary>
     Private Sub remove_but()
         Dim i As Integer
+
+        mnuexammode.DropDownItems.Clear()
 
         For i = 0 To noofexams - 1
             panelselexam.Controls.Remove(rdoexam(i))
@@ -1376,6 +1380,7 @@ Public Class frmmode
             gstrexamcode = dr.Item(6)
 
         End If
+        dr.Close()
 
 
         If rdolearnmode.Checked = True Then
@@ -1612,7 +1617,9 @@ Public Class frmmode
 
 
     Private Sub datagrdcustomize_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles datagrdcustomize.EditingControlShowing
-        ' Add an event handler to the control while entering edit mode
+        ' Add an event handler to the control while entering edit mode; a reused editing control
+        ' loses the one added before, so it is not added twice
+        RemoveHandler e.Control.KeyPress, AddressOf datagrdcustomize_KeyPress
         AddHandler e.Control.KeyPress, AddressOf datagrdcustomize_KeyPress
     End Sub
 

@@ -72,13 +72,14 @@ Public Class frmmultiuserlogin
     End Sub
 
     Private Function check_passwd(ByVal strpass As String) As Boolean
-        Dim cmdpass As New OleDbCommand("select passwd,emailid from multiuser_login where candname=?", con)
+        Dim cmdpass As New OleDbCommand("select passwd,emailid,rempasswd from multiuser_login where candname=?", con)
         cmdpass.Parameters.AddWithValue("@candname", cbousername.Text)
         Dim drdpass As OleDbDataReader = cmdpass.ExecuteReader
         If drdpass.HasRows Then
             drdpass.Read()
             gstremailid = CStr(drdpass(1))
-            If strpass = drdpass(0) Then
+            ' Only the password's hash is kept; a remembered password stands in the box as that hash.
+            If check_passwdhash(strpass, drdpass(0)) Or (drdpass(2) = True And strpass = drdpass(0)) Then
                 check_passwd = True
             Else
                 check_passwd = False
@@ -90,8 +91,8 @@ Public Class frmmultiuserlogin
     Private Sub butcruseract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butcruseract.Click
         stredcr = "cr"
         Dim frmadmin As New frmadminlogin
-        frmadmin.ShowDialog()
         frmadmin.StartPosition = FormStartPosition.CenterScreen
+        frmadmin.ShowDialog()
         frmadmin.Dispose()
     End Sub
 
@@ -103,8 +104,8 @@ Public Class frmmultiuserlogin
     Private Sub butedituseract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butedituseract.Click
         stredcr = "ed"
         Dim frmadmin As New frmadminlogin
-        frmadmin.ShowDialog()
         frmadmin.StartPosition = FormStartPosition.CenterScreen
+        frmadmin.ShowDialog()
         frmadmin.Dispose()
     End Sub
 

@@ -53,6 +53,7 @@ Partial Class frmsavedres
         Me.dgsavedres.ReadOnly = True
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dgsavedres.RowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgsavedres.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgsavedres.Size = New System.Drawing.Size(566, 192)
         Me.dgsavedres.TabIndex = 1
         '

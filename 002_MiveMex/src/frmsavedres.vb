@@ -114,17 +114,14 @@ Public Class frmsavedres
         Dim maxsc, passsc, sc, perc As Int16
         Dim res As String
 
-        ' dt is filtered by CandidateName, while the grid is filtered by UserName. Row currowind
-        ' of dt only matches the clicked grid row when both queries return the same rows in the
-        ' same order.
-        adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,PassScore,MaxScore,Percentage,Result,FileName FROM Muser_ResultsBrief where CandidateName=? and [Index]=" & intcid, con)
-        adp.SelectCommand.Parameters.AddWithValue("@CandidateName", If(strname, ""))
+        ' dt is filtered as the grid is, so row currowind of dt is the clicked grid row.
+        adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,PassScore,MaxScore,Percentage,Result,FileName FROM Muser_ResultsBrief where UserName=? and [Index]=" & intcid & " order by [Index] ", con)
+        adp.SelectCommand.Parameters.AddWithValue("@UserName", If(strname, ""))
         Dim dt As New DataTable
         adp.Fill(dt)
         If dt.Rows.Count = 0 Then
             MsgBox("No results found", MsgBoxStyle.Information, "Results")
         Else
-            ' Rows(currowind) throws if dt has fewer rows than the grid row index requires.
             strfname = dt.Rows(currowind).Item("FileName")
             'file to be viewed
             savedfile = strfname
@@ -153,8 +150,8 @@ Public Class frmsavedres
         Dim maxsc, passsc, sc, perc As Int16
         Dim res As String
 
-        adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,PassScore,MaxScore,Percentage,Result,FileName FROM ResultsBrief where CandidateName=? and [Index]=" & intcid, con)
-        adp.SelectCommand.Parameters.AddWithValue("@CandidateName", If(strname, ""))
+        adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,PassScore,MaxScore,Percentage,Result,FileName FROM ResultsBrief where UserName=? and [Index]=" & intcid, con)
+        adp.SelectCommand.Parameters.AddWithValue("@UserName", If(strname, ""))
         Dim dt As New DataTable
         adp.Fill(dt)
         If dt.Rows.Count = 0 Then
@@ -573,26 +570,26 @@ Public Class frmsavedres
             Case MsgBoxResult.No
                 Exit Sub
         End Select
-        ' The upper bound is fixed when the loop starts. Rows removed inside the loop shrink
-        ' Rows.Count, and the check on the next line stops indexing past the end.
-        For i = 0 To dgsavedres.Rows.Count - 1
+        ' From the last row up, so removing row i moves none of the rows still to be checked.
+        For i = dgsavedres.Rows.Count - 1 To 0 Step -1
             'check if the row is selected
             If i < dgsavedres.Rows.Count Then
                 If (dgsavedres.Rows(i).Selected) Then
                     elesel = dgsavedres.CurrentRow.Index
                     rowCount = i
                     If gblnmuser Then
-                        cmd = New OleDb.OleDbCommand("select FileName FROM Muser_ResultsBrief where CandidateName=? and [Index]=" & gintcid, con)
+                        cmd = New OleDb.OleDbCommand("select FileName FROM Muser_ResultsBrief where UserName=? and [Index]=" & gintcid, con)
                     Else
-                        cmd = New OleDb.OleDbCommand("select FileName FROM ResultsBrief where CandidateName=? and [Index]=" & gintcid, con)
+                        cmd = New OleDb.OleDbCommand("select FileName FROM ResultsBrief where UserName=? and [Index]=" & gintcid, con)
                     End If
-                    cmd.Parameters.AddWithValue("@CandidateName", If(gstrcname, ""))
+                    cmd.Parameters.AddWithValue("@UserName", If(gstrcname, ""))
 
                     reader = cmd.ExecuteReader
                     ' Read is called once, so FileName comes from the first row the query returns
                     ' for this candidate.
                     reader.Read()
                     strfrmdb = reader("FileName")
+                    reader.Close()
                     Dim delfile As String = App_path() & "\results\" & strfrmdb
                     If IO.File.Exists(delfile) Then
                         IO.File.Delete(delfile)
@@ -609,8 +606,7 @@ Public Class frmsavedres
                         cmd.ExecuteNonQuery()
                     End If
 
-                    ' The current row is removed, not necessarily row i.
-                    Me.dgsavedres.Rows.Remove(Me.dgsavedres.CurrentRow)
+                    Me.dgsavedres.Rows.Remove(Me.dgsavedres.Rows(i))
                 End If
 
             End If

@@ -399,7 +399,7 @@ Partial Class frmsettings
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "D:\MiveMexs\MiveMex\bin\Debug\Help\Examsim.chm"
+        Me.HelpProvider1.HelpNamespace = My.Application.Info.DirectoryPath & "\Help\Examsim.chm"
         '
         'butnext
         '

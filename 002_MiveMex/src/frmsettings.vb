@@ -32,6 +32,7 @@ Public Class frmsettings
         Dim totdatareader As OleDbDataReader = totques.ExecuteReader
         totdatareader.Read()
         intTotalQuest = totdatareader(0)
+        totdatareader.Close()
         lbltotalques.Text = intTotalQuest.ToString
         txtnoofques.Text = intTotalQuest.ToString
         If intTotalQuest = 0 Then
@@ -155,6 +156,7 @@ Public Class frmsettings
                 objdatareader.Read()
                 inttotcustques = objdatareader(0)
             End If
+            objdatareader.Close()
         End If
     End Sub
     ''' <summary>
@@ -200,6 +202,7 @@ Public Class frmsettings
                 validate_data = False
                 txtstartfrom.Text = ""
                 txtstartfrom.Focus()
+                Exit Function
             End If
 
         End If

@@ -40,6 +40,8 @@ Public Class frmsimlet
     ''' panel width to wrap text against.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        ' The base handler lays the form out at its new size first, so the panels below have their new widths.
+        MyBase.WndProc(m)
         If (m.Msg = WM_SIZE) Then
             Select Case (m.WParam.ToInt64())
                 Case SIZE_MINIMIZED
@@ -49,9 +51,6 @@ Public Class frmsimlet
                     setformcontrolsfor_windowstatechange()
             End Select
         End If
-        ' The base handler still runs for every message, so the form does its normal resize after
-        ' the labels are adjusted.
-        MyBase.WndProc(m)
     End Sub
     ''' <summary>
     ''' Scrolls both panels back to the top before the wrap widths are changed, so controls are
@@ -207,8 +206,8 @@ Public Class frmsimlet
 
         Dim tmpbutquestest_simlet As Button
         tmpbutquestest_simlet = CType(sender, Button)
-        ' The save is skipped only when both the review flag and the result flag are set.
-        If gblnrevbutclk = False Or gblnResOpen = False Then
+        ' The save is skipped when the review flag or the result flag is set.
+        If gblnrevbutclk = False And gblnResOpen = False Then
             ' The save has to come before the clear and before simsubqid changes, because it reads
             ' the checked state of the current controls and writes it under the old SubQid and
             ' type.
@@ -277,9 +276,8 @@ Public Class frmsimlet
         panelqid.Enabled = False
     End Sub
     ''' <summary>
-    ''' The stored AnsSel is the option's own AnsId, so a nonzero AnsSel means "selected". Options
-    ''' that are not checked are not written, and any value they already hold in the database stays
-    ''' as it is.
+    ''' The stored AnsSel is the option's own AnsId, so a nonzero AnsSel means "selected". Every
+    ''' option is first set back to 0, then the checked ones are written.
     ''' </summary>
     Private Sub save_Simlettypequesans()
         Dim Simletdeleteans As OleDbCommand
@@ -359,8 +357,7 @@ Public Class frmsimlet
             getsimansrs = New OleDbCommand("select AnsId,AnsSel from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid & " and CorrectAns =Yes", con)
             insimansrdr = getsimansrs.ExecuteReader
             ' Multiple choice starts at 1 and drops to 0 as soon as any correct option has AnsSel
-            ' 0. Extra wrong selections do not lower the score, and a sub-question with no correct
-            ' rows scores 1.
+            ' 0 or any wrong option is selected.
             simletscore = 1
             Do While insimansrdr.Read()
                 getsimsubqsans = New OleDbCommand("select count(*) from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid & " and AnsId= " & insimansrdr(0) & " and AnsSel<>0", con)
@@ -370,11 +367,21 @@ Public Class frmsimlet
 
                 If insimsubqsansrdr(0) = 0 Then
                     'not all correct answers selected
+                    insimsubqsansrdr.Close()
                     simletscore = 0
                     Exit Do
                 End If
                 insimsubqsansrdr.Close()
             Loop
+            If simletscore = 1 Then
+                getsimsubqsans = New OleDbCommand("select count(*) from Simlet_Ans where Qid=? and SubQid=? and CorrectAns=No and AnsSel<>0", con)
+                getsimsubqsans.Parameters.AddWithValue("?", gintqid)
+                getsimsubqsans.Parameters.AddWithValue("?", simsubqid)
+                insimsubqsansrdr = getsimsubqsans.ExecuteReader
+                insimsubqsansrdr.Read()
+                If insimsubqsansrdr(0) <> 0 Then simletscore = 0
+                insimsubqsansrdr.Close()
+            End If
 
 
             getsimsubqsans = New OleDbCommand("update Simlet_SubQus set score=" & simletscore & " where Qid=" & gintqid & " and SubQid=" & simsubqid, con)
@@ -522,14 +529,13 @@ Public Class frmsimlet
 
                     chktestsim(top_rdo_test_cal_index).CheckState = CheckState.Checked
                     ' For multiple choice this colouring runs only in review mode, and each
-                    ' selection is compared against the lowest correct AnsId only.
+                    ' selection is green when it is one of the correct AnsIds.
                     If gblnrevbutclk Then
                         Dim simsubqtqans As OleDbCommand
                         Dim simsubqtqansrdr As OleDbDataReader
-                        simsubqtqans = New OleDbCommand("select Ansid from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid & " and CorrectAns=yes order by Ansid", con)
+                        simsubqtqans = New OleDbCommand("select Ansid from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid & " and CorrectAns=yes and Ansid=" & getmltsubqanssigrdr(0), con)
                         simsubqtqansrdr = simsubqtqans.ExecuteReader
-                        simsubqtqansrdr.Read()
-                        If getmltsubqanssigrdr(0) <> simsubqtqansrdr(0) Then
+                        If simsubqtqansrdr.Read() = False Then
                             chktestsim(top_rdo_test_cal_index).BackColor = Color.FromArgb(255, 106, 106)
                         Else
                             chktestsim(top_rdo_test_cal_index).BackColor = Color.PaleGreen
@@ -685,8 +691,8 @@ Public Class frmsimlet
         testhideans.ExecuteNonQuery()
     End Sub
     ''' <summary>
-    ''' Database rows are matched to controls by position, so this relies on the rows coming back in
-    ''' the same AnsId order used when the controls were built. Only the controls change here, but
+    ''' Database rows are matched to controls by position, so the rows are read in the same AnsId
+    ''' order used when the controls were built. Only the controls change here, but
     ''' save_Simlettypequesans reads those controls, so switching sub-question or closing stores the
     ''' shown answers as selections.
     ''' </summary>
@@ -694,7 +700,7 @@ Public Class frmsimlet
         Dim simsubqansrs As OleDbCommand
         Dim simsubqansrdr As OleDbDataReader
         Dim tmpindex As Integer = 0
-        simsubqansrs = New OleDbCommand("select * from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid, con)
+        simsubqansrs = New OleDbCommand("select * from Simlet_Ans where Qid=" & gintqid & " and SubQid=" & simsubqid & " order by AnsId", con)
         simsubqansrdr = simsubqansrs.ExecuteReader
         Do While simsubqansrdr.Read()
             If simsubqtyp = "S" Then
@@ -727,9 +733,9 @@ Public Class frmsimlet
     End Sub
     
     Sub butclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butclose.Click
-        ' Closing saves the current sub-question in the same way switching does; only the
-        ' combination of review and result mode skips the save.
-        If gblnrevbutclk = False Or gblnResOpen = False Then
+        ' Closing saves the current sub-question in the same way switching does; review and
+        ' result mode skip the save.
+        If gblnrevbutclk = False And gblnResOpen = False Then
             save_Simlettypequesans()
         End If
         Me.Close()

@@ -26,6 +26,8 @@ Public Class frmsimulator
     Private Const SIZE_MINIMIZED As Integer = 1
     Private Const SIZE_MAXIMIZED As Integer = 2
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        ' The base handler lays the form out at its new size first, so the panels below have their new widths.
+        MyBase.WndProc(m)
         ' A wParam of 0 (named SC_RESTORE here) arrives on any ordinary resize as well as on
         ' restore. That case and SIZE_MAXIMIZED both re-fit the labels; a minimize changes
         ' nothing.
@@ -39,7 +41,6 @@ Public Class frmsimulator
             End If
         End If
 
-        MyBase.WndProc(m)
     End Sub
     ''' <summary>
     ''' Scrolls both panels to the top and caps the label widths so the AutoSize labels wrap inside
@@ -204,7 +205,7 @@ Public Class frmsimulator
             If File.Exists(filepath) = True Then
                 File.Delete(filepath)
             End If
-            acc_updconfrtfile = New OleDb.OleDbCommand("update Simulator_Confpath set Simuresfilename = 'NA'", con)
+            acc_updconfrtfile = New OleDb.OleDbCommand("update Simulator_Confpath set Simuresfilename = 'NA' where Qid=" & gintqid, con)
             acc_updconfrtfile.ExecuteNonQuery()
 
             resfilname = "Sim_" & gintqid
@@ -234,7 +235,7 @@ Public Class frmsimulator
 
     End Sub
     Function zerotoNine() As String
-        Return Chr(CInt(48 + Rnd() * 862150000 Mod 10))
+        Return Chr(CInt(48 + Int(Rnd() * 862150000 Mod 10)))
     End Function
     Function CreateRandNum() As String
         Dim nLoop As Integer

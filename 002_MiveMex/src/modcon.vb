@@ -163,4 +163,24 @@ Public Module modcon
             Next
         Next
     End Sub
+
+    ''' <summary>A user's password as multiuser_login keeps it: a random salt and the password's PBKDF2 hash, "salt:hash" in Base64.</summary>
+    Public Function hash_passwd(ByVal strpass As String) As String
+        Dim salt(15) As Byte
+        Using rng As New Security.Cryptography.RNGCryptoServiceProvider
+            rng.GetBytes(salt)
+        End Using
+        Using kdf As New Security.Cryptography.Rfc2898DeriveBytes(strpass, salt, 10000)
+            Return Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(kdf.GetBytes(32))
+        End Using
+    End Function
+
+    ''' <summary>True when strpass is the password that hash_passwd stored as strstored.</summary>
+    Public Function check_passwdhash(ByVal strpass As String, ByVal strstored As String) As Boolean
+        Dim parts() As String = strstored.Split(":"c)
+        If parts.Length <> 2 Then Return False
+        Using kdf As New Security.Cryptography.Rfc2898DeriveBytes(strpass, Convert.FromBase64String(parts(0)), 10000)
+            Return Convert.ToBase64String(kdf.GetBytes(32)) = parts(1)
+        End Using
+    End Function
 End Module

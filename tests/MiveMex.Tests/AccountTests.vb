@@ -34,8 +34,13 @@ Friend Module Dialogs
     End Function
 
     Friend Sub AddUser(ByVal candid As Integer, ByVal name As String, ByVal passwd As String)
-        Rows("INSERT INTO multiuser_login (candid, candname, emailid, passwd) VALUES (?, ?, ?, ?)", candid, name, name & "@mail.com", passwd)
+        Rows("INSERT INTO multiuser_login (candid, candname, emailid, passwd) VALUES (?, ?, ?, ?)", candid, name, name & "@mail.com", hash_passwd(passwd))
     End Sub
+
+    ''' <summary>Each account's name and whether the password it keeps (never in plain text) is the given one.</summary>
+    Friend Function Accounts(ByVal ParamArray passwds() As String) As IEnumerable(Of String)
+        Return Rows("SELECT candname, passwd FROM multiuser_login ORDER BY candid").Select(Function(r, i) CStr(r(0)) & " " & (CStr(r(1)) <> passwds(i) And check_passwdhash(passwds(i), CStr(r(1)))))
+    End Function
 End Module
 
 Public Class AccountTests
@@ -70,7 +75,7 @@ Public Class AccountTests
         login.butcruseract.PerformClick()
         Assert.Equal({"Please enter the administrator password", "Enter correct administrator password",
                       "@ symbol to be used atleast once", "User account created successfully" & vbCrLf & "Do you want to create one more user account?"}, texts)
-        Assert.Equal({"anna pw1", "bob pw2"}, Rows("SELECT candname || ' ' || passwd FROM multiuser_login ORDER BY candid").Select(Function(r) CStr(r(0))))
+        Assert.Equal({"anna True", "bob True"}, Accounts("pw1", "pw2"))
         Assert.True(login.Visible)
         Assert.Null(OpenForm(Of frmadminlogin)())
     End Sub
@@ -95,7 +100,7 @@ Public Class AccountTests
                                         End Sub)
         login.butedituseract.PerformClick()
         Assert.Equal({"User account updated successfully", "Do you want to delete a row"}, texts)
-        Assert.Equal({"anna new1"}, Rows("SELECT candname || ' ' || passwd FROM multiuser_login").Select(Function(r) CStr(r(0))))
+        Assert.Equal({"anna True"}, Accounts("new1"))
         Assert.True(login.Visible)
     End Sub
 
@@ -120,11 +125,14 @@ Public Class AccountTests
         OpenForm(Of frmmode)().mnulogout.PerformClick()
         login = MultiUserLogin()
         login.cbousername.SelectedItem = "anna"
-        Assert.Equal("pw1", login.txtpasswd.Text)
+        Assert.NotEqual("pw1", login.txtpasswd.Text)
         Assert.True(login.chkrempass.Checked)
         login.cbousername.SelectedItem = "bob"
         Assert.Equal("", login.txtpasswd.Text)
         Assert.False(login.chkrempass.Checked)
+        login.cbousername.SelectedItem = "anna"
+        login.butenter.PerformClick()
+        Assert.Equal("anna", gstrmuser)
     End Sub
 
     <Fact>

@@ -198,6 +198,8 @@ Public Class ExamTests
         Dim http As Label = lbldragtype2qus.First(Function(l) l IsNot Nothing AndAlso l.Text = "HTTP")
         Drop(http, lbldragtype2ans(0))
         Assert.Equal("HTTP", lbldragtype2ans(0).Text)
+        Raise(lbldragtype2ans(1), "OnDragLeave", EventArgs.Empty)
+        Assert.Equal(Drawing.Color.LightGray, lbldragtype2ans(1).BackColor)
         frm.butnext.PerformClick()
         Assert.Equal({1, 0, 0, 0}, Rows("SELECT AnsSel FROM DragNDrop WHERE QID = 7 ORDER BY AnsSrno").Select(Function(r) CInt(r(0))))
         Drop(lbldragtype2qus(3), lbldragtype2ans(1))
@@ -336,6 +338,8 @@ Public Class ExamTests
         Assert.Equal({"Sorry! You have exceeded the given time. The exam will end now"}, msgs)
         Assert.Null(OpenForm(Of frmsimulator)())
         Assert.NotNull(OpenForm(Of frmgrade)())
+        CloseAll()
+        Assert.Equal("00:59:59", Learn(1, 1, False, 60).lbltime.Text)
     End Sub
 
     <Fact>

@@ -35,8 +35,10 @@ Public Class GradeTests
     <InlineData(2, "M", "INSERT INTO AnsSelected (QId, Answer) VALUES (2, 5), (2, 7), (2, 6)", False)>
     <InlineData(3, "TL", "right", True)>
     <InlineData(3, "TL", "UPDATE Testlet_ScAns SET AnsSel = AnsId WHERE QId = 3 AND CorrectAns = 1 AND NOT (SubQid = 2 AND AnsId = 3)", False)>
+    <InlineData(3, "TL", "UPDATE Testlet_ScAns SET AnsSel = AnsId WHERE QId = 3 AND (CorrectAns = 1 OR SubQid = 2)", False)>
     <InlineData(4, "SML", "right", True)>
     <InlineData(4, "SML", "UPDATE Simlet_Ans SET AnsSel = AnsId WHERE QId = 4 AND SubQid = 2", False)>
+    <InlineData(4, "SML", "UPDATE Simlet_Ans SET AnsSel = AnsId WHERE QId = 4 AND (CorrectAns = 1 OR SubQid = 2)", False)>
     <InlineData(5, "SIM", "right", True)>
     <InlineData(5, "SIM", "UPDATE Simulator_commands SET CmdTyped = 1 WHERE [Index] = 1", False)>
     <InlineData(6, "DT1", "right", True)>
@@ -164,6 +166,31 @@ Public Class GradeTests
     End Sub
 
     <Fact>
+    Public Sub ReviewMarksOnlyWrongChoicesRedAndKeepsTheShownAnswersOutOfTheSavedOnes()
+        PrepareExam1(True, 1)
+        Rows("INSERT INTO AnsSelected (QId, Answer) VALUES (2, 5), (2, 6)")
+        Rows("UPDATE Testlet_ScAns SET AnsSel = AnsId WHERE QId = 3 AND SubQid = 2 AND CorrectAns = 1")
+        ShowGrade().butreview.PerformClick()
+        Dim exam As frmexam = OpenForm(Of frmexam)()
+        Dim red As Integer = Drawing.Color.FromArgb(255, 106, 106).ToArgb()
+        Assert.Equal("2", exam.lblqid.Text)
+        Assert.Equal({False, True}, lblmcsaans.Take(2).Select(Function(l) l.BackColor.ToArgb() = red))
+        exam.butnext.PerformClick()
+        Assert.Equal("3", exam.lblqid.Text)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(buttestsimques(1), {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Assert.Equal({True, False, True}, chktestsim.Select(Function(c) c.Checked))
+        Assert.Equal({Drawing.Color.PaleGreen, Drawing.Color.PaleGreen}, {chktestsim(0).BackColor, chktestsim(2).BackColor})
+        exam.mnutogglescreen.PerformClick()
+        Assert.Equal({Drawing.Color.PaleGreen, Drawing.Color.PaleGreen}, {chktestsim(0).BackColor, chktestsim(2).BackColor})
+        exam.mnutogglescreen.PerformClick()
+        exam.butnext.PerformClick()
+        Assert.Equal("4", exam.lblqid.Text)
+        OnOpen(Of frmsimlet)(Sub(dlg) dlg.butclose.PerformClick())
+        exam.butsimulator.PerformClick()
+        Assert.Empty(Rows("SELECT * FROM Simlet_Ans WHERE QId = 4 AND AnsSel <> 0"))
+    End Sub
+
+    <Fact>
     Public Sub IncorrectAndBookmarkedExamsInExamModeHoldThoseQuestionsAndClearEmptiesThem()
         PrepareExam1(True, 1, 2, 3, 4, 5, 6)
         ShowGrade().butmode.PerformClick()
@@ -256,7 +283,7 @@ Public Class GradeTests
         Dim reports As frmcandresults = OpenForm(Of frmcandresults)()
         Assert.Equal(Rows("SELECT [Index] FROM " & If(gblnmuser, "Muser_ResultsBrief", "ResultsBrief") & " WHERE UserName = ?", If(gblnmuser, gstrmuser, gstrsuser)).Select(Function(r) CInt(r(0))),
                      reports.dgcandres.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells(0).Value)))
-        reports.dgcandres.Rows(n).Selected = True
+        reports.dgcandres.CurrentCell = reports.dgcandres.Rows(n).Cells(1)
         reports.butview.PerformClick()
         Return OpenForm(Of frmsavedres)()
     End Function
