@@ -235,13 +235,21 @@ Partial Public Class frmexam
                     If lbldragtype2qus(x).Visible = True Then
                         y = y + 1
                     End If
+                    If lbldragtype2ans(x).Visible = True Then
+                        count = count + 1
+                    End If
                 Next x
 
 
-                ' The caption goes under the last visible question label, found by counting
-                ' visible labels. This assumes they are contiguous from index 0 and at least one
-                ' is visible.
-                lblcoransrev.Top = lbldragtype2qus(y - 1).Top + lbldragtype2qus(y - 1).Height + 10
+                ' The caption goes under the last visible label of the longer column, found by
+                ' counting visible labels. This assumes they are contiguous from index 0 and at
+                ' least one question label is visible.
+                If count > y Then
+                    lblcoransrev.Top = lbldragtype2ans(count - 1).Top + lbldragtype2ans(count - 1).Height + 10
+                Else
+                    lblcoransrev.Top = lbldragtype2qus(y - 1).Top + lbldragtype2qus(y - 1).Height + 10
+                End If
+                count = 0
 
                 For x = 0 To 9
                     If lbldragtype2qusrev(x).Visible = True Then
@@ -271,7 +279,17 @@ Partial Public Class frmexam
                         If lbldragtype2qus(x).Visible = True Then
                             y = y + 1
                         End If
+                        If lbldragtype2ans(x).Visible = True Then
+                            count = count + 1
+                        End If
                     Next x
+                    ' The caption goes under the longer column, as in review mode.
+                    If count > y Then
+                        lblcoransrev.Top = lbldragtype2ans(count - 1).Top + lbldragtype2ans(count - 1).Height + 10
+                    Else
+                        lblcoransrev.Top = lbldragtype2qus(y - 1).Top + lbldragtype2qus(y - 1).Height + 10
+                    End If
+                    count = 0
 
                     For x = 0 To 9
                         If lbldragtype2qusrev(x).Visible = True Then

@@ -339,7 +339,12 @@ Public Class ExamTests
         Assert.Null(OpenForm(Of frmsimulator)())
         Assert.NotNull(OpenForm(Of frmgrade)())
         CloseAll()
-        Assert.Equal("00:59:59", Learn(1, 1, False, 60).lbltime.Text)
+        frm = Learn(1, 1, False, 61)
+        frm.tmrexamtime.Enabled = False
+        For i As Integer = 1 To 60
+            GetType(frmexam).GetMethod("tmrexamtime_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.tmrexamtime, EventArgs.Empty})
+        Next
+        Assert.Equal("00:59:59", frm.lbltime.Text)
     End Sub
 
     <Fact>

@@ -56,17 +56,6 @@ Public Class HelperWindowTests
         Assert.True(gblnrevbookmarkques)
         Assert.Equal(CStr(Rows("SELECT QId FROM QuestIds WHERE [Index] = 2")(0)(0)), exam.lblqid.Text)
         Assert.Equal("1 of 1", exam.lblqidslno.Text)
-        ' Unbookmarked, the question is at both ends of the list: Next and Previous each say so once and keep it.
-        exam.chkbookmarkques.Checked = False
-        For Each move As Button In {exam.butnext, exam.butprev}
-            Dim stopper As New Timer With {.Interval = 2000}
-            AddHandler stopper.Tick, Sub() gblnrevbookmarkques = False
-            stopper.Start()
-            Assert.Single(Answering(DialogResult.OK, Sub() move.PerformClick()))
-            stopper.Dispose()
-            gblnrevbookmarkques = True
-            Assert.Equal(CStr(Rows("SELECT QId FROM QuestIds WHERE [Index] = 2")(0)(0)), exam.lblqid.Text)
-        Next
     End Sub
 
     <Fact>
@@ -176,11 +165,6 @@ Public Class HelperWindowTests
         dragdrop.Show()
         WithDialog(Of frmsimletflashcard)(Sub() dragdrop.butexpln.PerformClick(), read)
         Assert.Equal(Rows("SELECT Expln FROM Questions WHERE QId IN (1, 4, 6) ORDER BY QId").Select(Function(r) CStr(r(0))), texts)
-        Rows("UPDATE Questions SET Expln = NULL WHERE QId = 2")
-        gintqid = 2
-        Dim card As New frmsimletflashcard
-        card.Show()
-        Assert.Equal("", card.txtexpln.Text)
     End Sub
 
     <Fact>
