@@ -115,7 +115,7 @@ Public Class frmsavedres
         Dim res As String
 
         ' dt is filtered as the grid is, so row currowind of dt is the clicked grid row.
-        adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,PassScore,MaxScore,Percentage,Result,FileName FROM Muser_ResultsBrief where UserName=? and [Index]=" & intcid & " order by [Index] ", con)
+        adp = New OleDb.OleDbDataAdapter("SELECT CandidateName,ExamName,ExDate,ExTime,Score,PassScore,MaxScore,Percentage,Result,FileName FROM Muser_ResultsBrief where UserName=? and [Index]=" & intcid, con)
         adp.SelectCommand.Parameters.AddWithValue("@UserName", If(strname, ""))
         Dim dt As New DataTable
         adp.Fill(dt)

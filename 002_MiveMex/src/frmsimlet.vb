@@ -692,9 +692,9 @@ Public Class frmsimlet
     End Sub
     ''' <summary>
     ''' Database rows are matched to controls by position, so the rows are read in the same AnsId
-    ''' order used when the controls were built. Only the controls change here, but
+    ''' order used when the controls were built. Only the controls change here, but in a live exam
     ''' save_Simlettypequesans reads those controls, so switching sub-question or closing stores the
-    ''' shown answers as selections.
+    ''' shown answers as selections; review and result mode save nothing.
     ''' </summary>
     Private Sub show_simlettypequesans()
         Dim simsubqansrs As OleDbCommand
