@@ -83,7 +83,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ' The rows are read at once and the SQLite statement is finished: the program writes while its readers are open,
-        ' at times into the table being read (frmexam.8 DragNDrop), and an open SQLite statement would see those writes.
+        ' at times into the table being read (frmexam save_dragtype2ans: DragNDrop), and an open SQLite statement would see those writes.
         Public Function ExecuteReader() As OleDbDataReader
             Using cmd As Mono.Data.Sqlite.SqliteCommand = ToSqlite(), rd As Mono.Data.Sqlite.SqliteDataReader = cmd.ExecuteReader()
                 Return New OleDbDataReader(rd)
