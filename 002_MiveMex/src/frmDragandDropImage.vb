@@ -9,7 +9,7 @@ Public Class frmDragandDropImage
     Dim intlblansopttops() As Integer
     Dim intlblansoptleft() As Integer
     Dim strhtmlpath As String
-    Const SC_RESTORE As Integer = 0
+    Const SIZE_RESTORED As Integer = 0
     Const WM_SIZE As Integer = &H5
     Const SIZE_MINIMIZED As Integer = 1
     Const SIZE_MAXIMIZED As Integer = 2
@@ -26,7 +26,7 @@ Public Class frmDragandDropImage
                 lblQuestion.MaximumSize = New Size(panelquestion.Width - 30, 0)
                 PicboxQuestion.Top = lblQuestion.Top + lblQuestion.Height + 25
 
-            ElseIf m.WParam.ToInt64 = 0 Then
+            ElseIf m.WParam.ToInt64 = SIZE_RESTORED Then
                 lblQuestion.MaximumSize = New Size(panelquestion.Width - 30, 0)
                 PicboxQuestion.Top = lblQuestion.Top + lblQuestion.Height + 25
             End If

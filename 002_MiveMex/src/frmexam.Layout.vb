@@ -16,11 +16,6 @@ Partial Public Class frmexam
     Protected Overloads Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         ' The base handler lays the form out at its new size first, so the panels below have their new widths.
         MyBase.WndProc(m)
-        'WM_SIZE notification constant and its size types from winuser.h'
-        Const WM_SIZE As Integer = &H5
-        Const SIZE_RESTORED As Integer = 0
-        Const SIZE_MINIMIZED As Integer = 1
-        Const SIZE_MAXIMIZED As Integer = 2
 
         If m.Msg = WM_SIZE Then
             ' Minimizing leaves the layout untouched. The next maximize or restore lays everything

@@ -80,7 +80,7 @@ Partial Public Class frmexam
     Private expconf As String
     Private inttotrevqus As Integer
     Private mintrevquessno As Integer
-    Private Const SC_RESTORE As Integer = 0
+    Private Const SIZE_RESTORED As Integer = 0
     ''' <summary>
     ''' 5 is the Win32 WM_SIZE message number. The two constants below are the wParam values it
     ''' carries for a minimized (1) and a maximized (2) window.

@@ -27,7 +27,7 @@ Public Class frmsimlet
     Dim inttestsimsubqustops() As Int16
 
 
-    Const SC_RESTORE As Integer = 0
+    Const SIZE_RESTORED As Integer = 0
     ' window states
 
     Const WM_SIZE As Integer = &H5
@@ -47,7 +47,7 @@ Public Class frmsimlet
                 Case SIZE_MINIMIZED
                 Case SIZE_MAXIMIZED
                     setformcontrolsfor_windowstatechange()
-                Case 0
+                Case SIZE_RESTORED
                     setformcontrolsfor_windowstatechange()
             End Select
         End If

@@ -21,14 +21,14 @@ Public Class frmsimulator
     ' Stands in for the terminal control that sat in panelsimactivex: what is typed here is saved and checked.
     Friend txtsimterminal As New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill}
 
-    Private Const SC_RESTORE As Integer = 0
+    Private Const SIZE_RESTORED As Integer = 0
     Private Const WM_SIZE As Integer = 5
     Private Const SIZE_MINIMIZED As Integer = 1
     Private Const SIZE_MAXIMIZED As Integer = 2
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         ' The base handler lays the form out at its new size first, so the panels below have their new widths.
         MyBase.WndProc(m)
-        ' A wParam of 0 (named SC_RESTORE here) arrives on any ordinary resize as well as on
+        ' A wParam of SIZE_RESTORED (0) arrives on any ordinary resize as well as on
         ' restore. That case and SIZE_MAXIMIZED both re-fit the labels; a minimize changes
         ' nothing.
         If (m.Msg = WM_SIZE) Then
@@ -36,7 +36,7 @@ Public Class frmsimulator
 
             ElseIf (m.WParam.ToInt64 = SIZE_MAXIMIZED) Then
                 setformcontrolsfor_windowstatechange()
-            ElseIf (m.WParam.ToInt64 = SC_RESTORE) Then
+            ElseIf (m.WParam.ToInt64 = SIZE_RESTORED) Then
                 setformcontrolsfor_windowstatechange()
             End If
         End If
