@@ -14,7 +14,7 @@ Partial Public Class frmexam
         'Displays the question text as label
 
         Dim strquescat As String
-        Dim dblquescatlen As Short
+        Dim intquescatlen As Short
         Dim cmdlblcatandques As OleDb.OleDbCommand
         Dim rslblcatandques As OleDb.OleDbDataReader
 
@@ -23,12 +23,12 @@ Partial Public Class frmexam
         rslblcatandques.Read()
         ' Only QName is used; CatName comes back with the join but is not shown.
         strquescat = rslblcatandques.Item(1)
-        dblquescatlen = Len(strquescat)
+        intquescatlen = Len(strquescat)
         lblmcsaques = New System.Windows.Forms.Label
         lblmcsaques.Location = New System.Drawing.Point(17, 19)
-        lblmcsaques.Size = New System.Drawing.Size(CInt(dblquescatlen), CInt(dblquescatlen))
+        lblmcsaques.Size = New System.Drawing.Size(intquescatlen, intquescatlen)
         lblmcsaques.AutoSize = True
-        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         lblmcsaques.Text = ""
         lblmcsaques.Text = CStr(rslblcatandques.Item(1))
 
@@ -83,9 +83,9 @@ Partial Public Class frmexam
         chkmcma(intansopt).AutoSize = True
         lblmcsaans(intansopt).AutoSize = True
         lblmcsaans(intansopt).Size = New System.Drawing.Size(39, 13)
-        chkmcma(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        chkmcma(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
 
-        lblmcsaans(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lblmcsaans(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         chkmcma(intansopt).BackColor = Color.Snow
 
         ' The first answer sits 10 pixels below the exhibit picture when it is shown, else below
@@ -102,7 +102,7 @@ Partial Public Class frmexam
             End If
             ' The box is pushed down 5 pixels at font sizes 12 and 14, and 2 otherwise, to line up
             ' with the label text.
-            If strsize = 12 Or strsize = 14 Then
+            If intfontsize = 12 Or intfontsize = 14 Then
                 chkmcma(intansopt).Top = lblmcsaans(intansopt).Top + 5
             Else
                 chkmcma(intansopt).Top = lblmcsaans(intansopt).Top + 2
@@ -112,7 +112,7 @@ Partial Public Class frmexam
         Else
             chkmcma(intansopt).Left = chkmcma(intansopt - 1).Left
             lblmcsaans(intansopt).Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 5
-            If strsize = 12 Or strsize = 14 Then
+            If intfontsize = 12 Or intfontsize = 14 Then
                 chkmcma(intansopt).Top = lblmcsaans(intansopt).Top + 5
             Else
                 chkmcma(intansopt).Top = lblmcsaans(intansopt).Top + 2
@@ -191,8 +191,8 @@ Partial Public Class frmexam
         lblmcsaans(intansopt).AutoSize = True
         lblmcsaans(intansopt).Size = New System.Drawing.Size(39, 13)
         rdomcsa(intansopt).Size = New System.Drawing.Size(14, 13)
-        rdomcsa(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
-        lblmcsaans(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        rdomcsa(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
+        lblmcsaans(intansopt).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         If intansopt = 0 Then
             'ANS1
             If pictestletques.Visible = True Then
@@ -202,7 +202,7 @@ Partial Public Class frmexam
                 rdomcsa(intansopt).Left = lblmcsaques.Left + 10
                 lblmcsaans(intansopt).Top = lblmcsaques.Top + lblmcsaques.Height + 10
             End If
-            If strsize = 12 Or strsize = 14 Then
+            If intfontsize = 12 Or intfontsize = 14 Then
                 rdomcsa(intansopt).Top = lblmcsaans(intansopt).Top + 5
             Else
                 rdomcsa(intansopt).Top = lblmcsaans(intansopt).Top + 2
@@ -211,7 +211,7 @@ Partial Public Class frmexam
         Else
             rdomcsa(intansopt).Left = rdomcsa(intansopt - 1).Left
             lblmcsaans(intansopt).Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 5
-            If strsize = 12 Or strsize = 14 Then
+            If intfontsize = 12 Or intfontsize = 14 Then
                 rdomcsa(intansopt).Top = lblmcsaans(intansopt).Top + 5
             Else
                 rdomcsa(intansopt).Top = lblmcsaans(intansopt).Top + 2
@@ -261,7 +261,7 @@ Partial Public Class frmexam
         'Displays the question text as label
 
         Dim strquescat As String
-        Dim dblquescatlen As Short
+        Dim intquescatlen As Short
         Dim cmdlblcatandques As OleDb.OleDbCommand
         Dim rslblcatandques As OleDb.OleDbDataReader
 
@@ -270,12 +270,12 @@ Partial Public Class frmexam
 
         rslblcatandques.Read()
         strquescat = rslblcatandques.Item(1)
-        dblquescatlen = Len(strquescat)
+        intquescatlen = Len(strquescat)
         lblmcsaques = New System.Windows.Forms.Label
         lblmcsaques.Location = New System.Drawing.Point(15, 19)
-        lblmcsaques.Size = New System.Drawing.Size(CInt(dblquescatlen), CInt(dblquescatlen))
+        lblmcsaques.Size = New System.Drawing.Size(intquescatlen, intquescatlen)
         lblmcsaques.AutoSize = True
-        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         lblmcsaques.Text = ""
         lblmcsaques.Text = CStr(rslblcatandques.Item(1))
 
@@ -435,7 +435,7 @@ redorandur1:                Randomize()
             lbldragtype2qus(i).Visible = False
             lbldragtype2qus(i).BorderStyle = BorderStyle.FixedSingle
             lbldragtype2qus(i).AutoSize = True
-            lbldragtype2qus(i).Font = New Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+            lbldragtype2qus(i).Font = New Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
             lbldragtype2qus(i).BackColor = Color.LightGray
             panelques.Controls.Add(lbldragtype2qus(i))
 
@@ -457,7 +457,7 @@ redorandur1:                Randomize()
             lbldragtype2ans(i).Visible = False
             lbldragtype2ans(i).BorderStyle = BorderStyle.FixedSingle
             lbldragtype2ans(i).AutoSize = True
-            lbldragtype2ans(i).Font = New Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+            lbldragtype2ans(i).Font = New Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
             lbldragtype2ans(i).BackColor = Color.LightGray
             lbldragtype2ans(i).AllowDrop = True
             panelques.Controls.Add(lbldragtype2ans(i))

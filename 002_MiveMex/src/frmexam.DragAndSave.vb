@@ -34,7 +34,7 @@ Partial Public Class frmexam
         lblmcsaques.Location = New Point(15, 19)
         lblmcsaques.Size = New Size(length, length)
         lblmcsaques.AutoSize = True
-        lblmcsaques.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+        lblmcsaques.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
         lblmcsaques.Text = ""
         lblmcsaques.Text = drmcsques(1)
         panelques.Controls.Add(lblmcsaques)
@@ -103,7 +103,7 @@ Partial Public Class frmexam
             lbldragtype2ans(intcount).Visible = False
             lbldragtype2ans(intcount).BorderStyle = BorderStyle.FixedSingle
             lbldragtype2ans(intcount).AutoSize = True
-            lbldragtype2ans(intcount).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+            lbldragtype2ans(intcount).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
             lbldragtype2ans(intcount).BackColor = Color.LightGray
             ' DragEnter and DragDrop fire on a control only when AllowDrop is True.
             lbldragtype2ans(intcount).AllowDrop = True
@@ -367,22 +367,20 @@ Partial Public Class frmexam
     End Sub
     Private Sub lbldragtype2ans_dragdrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         Dim lblQusdrag As Label
-        ' This local shadows the form-level temp, so a drop does not overwrite the text that
-        ' mouseup restores.
-        Dim temp As String
+        Dim strdragtext As String
 
-        'Step1:Save the value to variable so that label can be 
+        'Save the value to variable so that label can be 
         'dragged from answer control to its original position
         lblQusdrag = CType(e.Data.GetData(GetType(Label)), Label)
-        temp = lblQusdrag.Text
+        strdragtext = lblQusdrag.Text
 
-        'Step3: Assign the saved value to answer label
+        'Assign the saved value to answer label
 
         Dim lblanstemp As Label
 
         lblanstemp = CType(sender, Label)
         lblanstemp.BorderStyle = BorderStyle.FixedSingle
-        lblanstemp.Text = temp
+        lblanstemp.Text = strdragtext
         ' The target takes the source's Tag, and DragEnter reads a Tag of 0 as an empty target to
         ' keep grey.
         lblanstemp.Tag = lblQusdrag.Tag
@@ -600,7 +598,7 @@ Partial Public Class frmexam
     End Sub
 
     Private Sub save_singletypeans()
-        Dim selectqid As Integer
+        Dim selectansid As Integer
         Dim intcount As Integer
         Dim cmdanssel, cmdupdatequestids As OleDbCommand
         Dim rstanssel As OleDbDataReader
@@ -614,10 +612,10 @@ Partial Public Class frmexam
 
             If rdomcsa(intcount).Checked = True Then
                 ' The option's Tag holds the answer id stored in AnsSelected.Answer.
-                selectqid = rdomcsa(intcount).Tag
+                selectansid = rdomcsa(intcount).Tag
                 cmdanssel = New OleDbCommand("INSERT INTO AnsSelected (QId,Answer) VALUES (?,?)", con)
                 cmdanssel.Parameters.AddWithValue("@QId", gintqid)
-                cmdanssel.Parameters.AddWithValue("@Answer", selectqid)
+                cmdanssel.Parameters.AddWithValue("@Answer", selectansid)
                 cmdanssel.ExecuteNonQuery()
                 ' Only the first checked option is saved, so a single-choice question has at most
                 ' one row.
@@ -633,7 +631,7 @@ Partial Public Class frmexam
         cmdupdatequestids.ExecuteNonQuery()
     End Sub
     Private Sub save_multiplechoiceans()
-        Dim selectqid As Integer
+        Dim selectansid As Integer
         Dim intcount As Integer
         Dim cmdanssel, cmdupdatequestids As OleDbCommand
         Dim rstanssel As OleDbDataReader
@@ -648,10 +646,10 @@ Partial Public Class frmexam
         For intcount = 0 To intansopt - 1
 
             If chkmcma(intcount).CheckState = CheckState.Checked Then
-                selectqid = chkmcma(intcount).Tag
+                selectansid = chkmcma(intcount).Tag
                 cmdanssel = New OleDbCommand("INSERT INTO AnsSelected (QId,Answer) VALUES (?,?)", con)
                 cmdanssel.Parameters.AddWithValue("@QId", gintqid)
-                cmdanssel.Parameters.AddWithValue("@Answer", selectqid)
+                cmdanssel.Parameters.AddWithValue("@Answer", selectansid)
                 cmdanssel.ExecuteNonQuery()
                 flagfindTag = True
             End If

@@ -5,11 +5,11 @@ Partial Public Class frmexam
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Stacks the review-mode drag rows under question row k-1, so k must be at least 1. Each row
-    ''' sits 10 px below the one above it. For example, with row k-1 at Top 100 and Height 20,
-    ''' lblcoransrev lands at Top 130.
+    ''' Stacks the review-mode drag rows under question row lnsaquescnt-1, so lnsaquescnt must be
+    ''' at least 1. Each row sits 10 px below the one above it. For example, with that row at Top
+    ''' 100 and Height 20, lblcoransrev lands at Top 130.
     ''' </summary>
-    Private Sub arrange_dragtypectlsinresmode(ByVal k As Integer)
+    Private Sub arrange_dragtypectlsinresmode(ByVal lnsaquescnt As Integer)
 
         Dim l As Integer
         Dim rowcnt As Integer
@@ -18,7 +18,7 @@ Partial Public Class frmexam
         ' Caps the label 50 px narrower than the panel. A height of 0 in MaximumSize leaves the
         ' height unlimited.
         lblcoransrev.MaximumSize = New Size(panelques.Width - 50, 0)
-        lblcoransrev.Top = lbldragtype2qus(k - 1).Top + lbldragtype2qus(k - 1).Height + 10
+        lblcoransrev.Top = lbldragtype2qus(lnsaquescnt - 1).Top + lbldragtype2qus(lnsaquescnt - 1).Height + 10
 
         For l = 0 To 9
 
@@ -102,7 +102,7 @@ Partial Public Class frmexam
 
         Call load_time()
 
-        ' Must run before the question is displayed, so strsize and gintfontsize hold the saved
+        ' Must run before the question is displayed, so intfontsize and gintfontsize hold the saved
         ' size first.
         fetch_font_size()
 
@@ -249,19 +249,19 @@ Partial Public Class frmexam
         Dim cmdfsize As OleDbCommand
         Dim drfsize As OleDbDataReader
 
-        ' Only the first column of the first row is used. On an empty table strsize keeps its
+        ' Only the first column of the first row is used. On an empty table intfontsize keeps its
         ' current value, and a Null value makes CInt throw.
         cmdfsize = New OleDbCommand("select * from user_font", con)
         drfsize = cmdfsize.ExecuteReader
         If drfsize.HasRows Then
             drfsize.Read()
-            strsize = CInt(drfsize.Item(0))
+            intfontsize = CInt(drfsize.Item(0))
         End If
 
-        ' prevstrsize is what setfontin_restoremode returns to after maximize mode.
-        prevstrsize = strsize
+        ' intprevfontsize is what setfontin_restoremode returns to after maximize mode.
+        intprevfontsize = intfontsize
 
-        gintfontsize = strsize
+        gintfontsize = intfontsize
 
         drfsize.Close()
     End Sub
@@ -325,14 +325,14 @@ Partial Public Class frmexam
 
     ''' <summary>
     ''' Acts only when the size is exactly 10, raising it to 12. Other sizes are left unchanged, and
-    ''' a second call does nothing because strsize is then 12.
+    ''' a second call does nothing because intfontsize is then 12.
     ''' </summary>
     Private Sub setfontin_maximizemode()
 
         Dim i As Integer
 
-        If strsize = 10 Then
-            strsize = 12
+        If intfontsize = 10 Then
+            intfontsize = 12
 
             Select Case strQuestType
 
@@ -396,58 +396,58 @@ Partial Public Class frmexam
 
         Dim i As Integer
         ' Returns to the size read by fetch_font_size, whatever size maximize mode applied.
-        strsize = prevstrsize
+        intfontsize = intprevfontsize
         Select Case strQuestType
 
             Case "S"
 
-                lblmcsaques.Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                lblmcsaques.Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
 
                 For i = 0 To UBound(rdomcsa)
-                    rdomcsa(i).Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                    rdomcsa(i).Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
                 Next i
 
                 For i = 0 To UBound(lblmcsaans)
-                    lblmcsaans(i).Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                    lblmcsaans(i).Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
                 Next i
 
             Case "M"
 
-                lblmcsaques.Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                lblmcsaques.Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
 
                 For i = 0 To UBound(chkmcma)
-                    chkmcma(i).Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                    chkmcma(i).Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
                 Next i
 
                 For i = 0 To UBound(lblmcsaans)
-                    lblmcsaans(i).Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                    lblmcsaans(i).Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
                 Next i
 
             Case "TL"
 
-                lbltestletques.Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
-                lbltestletquesdes.Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
-                lbltestsimsubques.Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                lbltestletques.Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
+                lbltestletquesdes.Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
+                lbltestsimsubques.Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
 
 
                 For i = 0 To UBound(buttestsimques) - 1
-                    buttestsimques(i).Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                    buttestsimques(i).Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
                 Next i
 
                 If subqtype = "S" Then
                     For i = 0 To UBound(rdotestsim)
-                        rdotestsim(i).Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                        rdotestsim(i).Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
                     Next i
                 ElseIf subqtype = "M" Then
                     For i = 0 To UBound(chktestsim)
-                        chktestsim(i).Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                        chktestsim(i).Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
                     Next i
                 End If
 
 
             Case "SIM", "SML"
 
-                lblmcsaques.Font = New Font("Microsoft Sans Serif", prevstrsize, FontStyle.Regular)
+                lblmcsaques.Font = New Font("Microsoft Sans Serif", intprevfontsize, FontStyle.Regular)
         End Select
     End Sub
     ''' <summary>

@@ -62,7 +62,7 @@ Partial Public Class frmexam
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True
             lblcoransrev.MaximumSize = New Size(panelques.Width - 50, 0)
-            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             panelques.Controls.Add(lblcoransrev)
             lblcoransrev.Text = "The correct answer for this particular question is displayed on the left"
@@ -112,7 +112,7 @@ Partial Public Class frmexam
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True
             lblcoransrev.MaximumSize = New Size(panelques.Width - 50, 0)
-            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             panelques.Controls.Add(lblcoransrev)
             lblcoransrev.Text = "The correct answer for this particular question is displayed on the left"
@@ -159,7 +159,7 @@ Partial Public Class frmexam
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True
             lblcoransrev.MaximumSize = New Size(panelques.Width - 50, 0)
-            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             panelques.Controls.Add(lblcoransrev)
             lblcoransrev.Text = "The correct answer for this particular question is displayed on the left"
@@ -205,7 +205,7 @@ Partial Public Class frmexam
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True
             lblcoransrev.MaximumSize = New Size(panelques.Width - 50, 0)
-            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lblcoransrev.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             panelques.Controls.Add(lblcoransrev)
             lblcoransrev.Text = "The correct answer for this particular question is displayed on the left"
@@ -246,7 +246,7 @@ Partial Public Class frmexam
             lbldragtype2qusrev(i).Visible = False
             lbldragtype2qusrev(i).Size = New Size(mxquswt, mxqusht)
             lbldragtype2qusrev(i).BorderStyle = BorderStyle.FixedSingle
-            lbldragtype2qusrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lbldragtype2qusrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             If i = 0 Then
                 lbldragtype2qusrev(i).Left = lblcoransrev.Left
@@ -296,7 +296,7 @@ Partial Public Class frmexam
             lbldragtype2qusrev(i).Visible = False
             lbldragtype2qusrev(i).Size = New Size(mxquswt, mxqusht)
             lbldragtype2qusrev(i).BorderStyle = BorderStyle.FixedSingle
-            lbldragtype2qusrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lbldragtype2qusrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             If i = 0 Then
                 lbldragtype2qusrev(i).Left = lblcoransrev.Left
@@ -346,7 +346,7 @@ Partial Public Class frmexam
             lbldragtype2ansrev(i).Visible = False
             lbldragtype2ansrev(i).Size = New Size(mxquswt, mxqusht)
             lbldragtype2ansrev(i).BorderStyle = BorderStyle.FixedSingle
-            lbldragtype2ansrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lbldragtype2ansrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             If i = 0 Then
                 ' The answer column starts 100 px to the right of the first question label.
@@ -392,7 +392,7 @@ Partial Public Class frmexam
             lbldragtype2ansrev(i).Visible = False
             lbldragtype2ansrev(i).Size = New Size(mxquswt, mxqusht)
             lbldragtype2ansrev(i).BorderStyle = BorderStyle.FixedSingle
-            lbldragtype2ansrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, _
+            lbldragtype2ansrev(i).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, _
                     System.Drawing.FontStyle.Regular)
             If i = 0 Then
                 lbldragtype2ansrev(i).Left = lbldragtype2qusrev(0).Left + lbldragtype2qusrev(0).Width + 100
@@ -520,7 +520,7 @@ CheckPoint:
         If butprev.Enabled = False And blnprevdisabled = False Then
             butprev.Enabled = True
         End If
-        IntPrevQuestionId = mintCurQuesInd
+        mintPrevQuesInd = mintCurQuesInd
         ' Bookmark and answer state are saved only during the live exam. In review mode
         ' (gblnrevbutclk) and results mode (gblnResOpen) nothing is written back.
         If gblnrevbutclk = False And gblnResOpen = False Then
@@ -567,12 +567,12 @@ CheckPoint:
             ' it no longer matches the filter, and redraws it, with Next left disabled. For example, if the current Index is 12, the retry searches for
             ' Index > 11. mintrevquessno is lowered here and raised again on the retry, so the net
             ' change is zero.
-            IntPrevQuestionId = mintCurQuesInd
+            mintPrevQuesInd = mintCurQuesInd
             butnext.Enabled = False
 
 
             MsgBox("You are at the Last Question", MsgBoxStyle.Information, "Exam Questions")
-            mintCurQuesInd = IntPrevQuestionId - 1
+            mintCurQuesInd = mintPrevQuesInd - 1
             mintrevquessno = mintrevquessno - 1
             rdCMD.Close()
             blnretry = True
@@ -625,7 +625,7 @@ CheckPoint:
             butnext.Enabled = True
         End If
 
-        IntPrevQuestionId = mintCurQuesInd
+        mintPrevQuesInd = mintCurQuesInd
         If gblnrevbutclk = False And gblnResOpen = False Then
             insert_bookmarktable()
         End If
@@ -662,7 +662,7 @@ CheckPoint:
             ' This mirrors the end-of-list handling in butnext_Click. The index is raised by one
             ' so that the unfiltered "[Index] < ?" matches the current question again. For example, Index 1
             ' becomes 2, and the search for Index < 2 returns Index 1.
-            IntPrevQuestionId = mintCurQuesInd
+            mintPrevQuesInd = mintCurQuesInd
             butprev.Enabled = False
 
             MsgBox("You are at the First Question", MsgBoxStyle.Information, "Exam Questions")

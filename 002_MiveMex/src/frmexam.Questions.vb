@@ -7,7 +7,7 @@ Partial Public Class frmexam
     ''' review mode it then locks the answers and shows the answer status.
     ''' </summary>
     Private Sub procto_dispquesandansoption(ByVal shqid As Short)
-        Dim strqnam As String = ""
+        Dim strqtype As String = ""
         Dim strexpnfr As String = ""
 
         ' Reset before building the options. The review-mode loops over rdomcsa and chkmcma run to
@@ -27,16 +27,16 @@ Partial Public Class frmexam
         ' The result of Read is not checked, so a QId with no matching row fails on the next line.
         dtrquest.Read()
 
-        ' Column 3 is QType. strqnam holds this type code, not the question text.
+        ' Column 3 is QType.
         strQuestType = dtrquest(3)
 
-        strqnam = strQuestType
+        strqtype = strQuestType
         strexhibitpath = dtrquest("ExhibitPath")
         strexpnfr = dtrquest("Expln")
         fetch_explnforques(strexpnfr)
 
 
-        Select Case strqnam
+        Select Case strqtype
             Case "S"
                 poplatesingletypeans()
             Case "M"
@@ -91,7 +91,7 @@ Partial Public Class frmexam
         ' not open.
         If gblnResOpen = True Then
             procto_dispstatus()
-            Select Case strqnam
+            Select Case strqtype
                 Case "S"
                     show_singletypeans()
                 Case "M"
@@ -118,7 +118,7 @@ Partial Public Class frmexam
             showansstatus_inrevresmode()
         ElseIf gblnrevbutclk = True Then
             procto_dispbutstatus_inrevmode()
-            Select Case strqnam
+            Select Case strqtype
                 Case "S"
                     show_singletypeans()
                 Case "M"
@@ -179,11 +179,11 @@ Partial Public Class frmexam
         Dim blnansmatch As Boolean = True
         Dim cmdans As New OleDbCommand("select AnsSrno,AnsSel from DragNDrop where Qid=? and AnsCor=yes", con)
         cmdans.Parameters.AddWithValue("?", gintqid)
-        Dim dtrdyntype3ques As OleDbDataReader = cmdans.ExecuteReader
+        Dim dtrdragtype2ques As OleDbDataReader = cmdans.ExecuteReader
 
         ' Stops at the first mismatch, since one wrong placement makes the whole answer wrong.
-        While dtrdyntype3ques.Read
-            If dtrdyntype3ques("AnsSrno") <> dtrdyntype3ques("AnsSel") Then
+        While dtrdragtype2ques.Read
+            If dtrdragtype2ques("AnsSrno") <> dtrdragtype2ques("AnsSel") Then
                 blnansmatch = False
                 Exit While
             End If
@@ -193,7 +193,7 @@ Partial Public Class frmexam
         Else
             blnchk = False
         End If
-        dtrdyntype3ques.Close()
+        dtrdragtype2ques.Close()
         Return blnchk
     End Function
 
@@ -366,7 +366,7 @@ Partial Public Class frmexam
         lbltestletquesdes.Size = New System.Drawing.Size(39, 13)
 
         lbltestletquesdes.AutoSize = True
-        lbltestletquesdes.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Italic)
+        lbltestletquesdes.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Italic)
         lbltestletquesdes.Text = "This kind of task involves a scenario based testlet. It consists of the description of the scenario and questions based on the scenario. It contains " & nooftestqus & " questions that relate to the scenario below" & vbCrLf & vbCrLf
         panelques.Controls.Add(lbltestletquesdes)
 
@@ -382,7 +382,7 @@ Partial Public Class frmexam
         ' and sizing above therefore decides the vertical stacking.
         lbltestletques.Top = lbltestletquesdes.Top + lbltestletquesdes.Height
         lbltestletques.Left = lbltestletquesdes.Left
-        lbltestletques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lbltestletques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
 
         lbltestletques.Text = strscmq
         panelques.Controls.Add(lbltestletques)
@@ -428,17 +428,13 @@ Partial Public Class frmexam
         Dim cmdexpln As New OleDbCommand("SELECT Expln FROM Questions where QId = ?", con)
         cmdexpln.Parameters.AddWithValue("?", gintqid)
         Dim dtrexpln As OleDbDataReader
-        Dim intqid As String
 
         Dim strExplanation As String
         dtrexpln = cmdexpln.ExecuteReader
 
         dtrexpln.Read()
         If dtrexpln(0) <> "NA" Then
-            intqid = dtrexpln(0)
-            strExplanation = intqid
-        Else
-            intqid = ""
+            strExplanation = dtrexpln(0)
         End If
         dtrexpln.Close()
         Return strExplanation
@@ -452,7 +448,7 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub populatesimulatorques()
 
-        Dim strdimnsimloq As String
+        Dim strsimques As String
         Dim intdisplen As Short
         panelques.Visible = True
         Dim cmdsimulator As New OleDbCommand("SELECT Categories.CatName, Questions.QName FROM Categories INNER JOIN Questions ON Categories.[Index] = Questions.CatInd where Questions.QId = ?", con)
@@ -460,9 +456,9 @@ Partial Public Class frmexam
         Dim dtrsim As OleDbDataReader = cmdsimulator.ExecuteReader
 
         dtrsim.Read()
-        strdimnsimloq = dtrsim(1)
+        strsimques = dtrsim(1)
 
-        intdisplen = Len(strdimnsimloq)
+        intdisplen = Len(strsimques)
 
         lblmcsaques = New System.Windows.Forms.Label()
         lblmcsaques.Location = New System.Drawing.Point(17, 19)
@@ -471,7 +467,7 @@ Partial Public Class frmexam
         wraplabel(lblmcsaques)
 
         lblmcsaques.AutoSize = True
-        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
 
         lblmcsaques.Text = ""
         proctoset_tablepanellayoutdef()
@@ -495,7 +491,7 @@ Partial Public Class frmexam
         lblmcsaques.AutoSize = True
         lblmcsaques.MaximumSize = New Size(panelques.Width - 50, 0)
 
-        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
 
         lblmcsaques.Text = ""
         ' Gives 99% of the height to the question row and 1% to the answer row. A simlet is
@@ -543,7 +539,7 @@ Partial Public Class frmexam
         ' Placed 25 px below the selected-question label inside the answer panel.
         lbltestsimsubques.Top = lblselquesnum.Top + lblselquesnum.Height + 25
         lbltestsimsubques.Left = lblselquesnum.Left
-        lbltestsimsubques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lbltestsimsubques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
 
         lbltestsimsubques.Text = scsubqname
         panelansoption.Controls.Add(lbltestsimsubques)
@@ -583,7 +579,7 @@ Partial Public Class frmexam
         lbltestsimsubques.Size = New System.Drawing.Size(39, 13)
         lbltestsimsubques.Top = lblselquesnum.Top + lblselquesnum.Height + 25
         lbltestsimsubques.Left = lblselquesnum.Left
-        lbltestsimsubques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lbltestsimsubques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
 
         lbltestsimsubques.Text = simsubqname
         panelansoption.Controls.Add(lbltestsimsubques)

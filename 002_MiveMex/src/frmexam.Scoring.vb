@@ -57,13 +57,13 @@ Partial Public Class frmexam
             ' With no correct row, score keeps its default of 0 and that 0 is still written.
             If rd.HasRows Then
                 rd.Read()
-                Dim val1 As Integer = CInt(rd(0))
-                Dim val2 As Integer = CInt(rd(1))
+                Dim intansid As Integer = CInt(rd(0))
+                Dim intanssel As Integer = CInt(rd(1))
 
                 ' A selected option stores its own AnsId in AnsSel, so they match only when this
                 ' correct option was picked. With AnsId 3, AnsSel 3 scores 1 and AnsSel 0 scores
                 ' 0.
-                If val1 = val2 Then
+                If intansid = intanssel Then
                     score = 1
                 Else
                     score = 0
@@ -163,10 +163,10 @@ Partial Public Class frmexam
 
             If rd.HasRows Then
                 rd.Read()
-                Dim val1 As Integer = CInt(rd(0))
-                Dim val2 As Integer = CInt(rd(1))
+                Dim intansid As Integer = CInt(rd(0))
+                Dim intanssel As Integer = CInt(rd(1))
 
-                If val1 = val2 Then
+                If intansid = intanssel Then
                     simscore = 1
                 Else
                     simscore = 0

@@ -9,10 +9,10 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub setfontfor_dragtype2ques()
         Dim x As Integer
-        Dim tmpres As Integer = 0
-        Dim count As Integer = 0
-        Dim tmpres1 As Integer
-        Dim tmpn As Integer = 0
+        Dim lnrevquescnt As Integer = 0
+        Dim lnsaquescnt As Integer = 0
+        Dim lnrevanscnt As Integer
+        Dim lnsaanscnt As Integer = 0
         tmpmaxquslen = 0
         tmpmaxanslen = 0
         mxansht = 0
@@ -21,35 +21,35 @@ Partial Public Class frmexam
         mxqusht = 0
         For x = 0 To 9
             If lbldragtype2qus(x).Visible = True Then
-                lbldragtype2qus(x).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                lbldragtype2qus(x).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 lbldragtype2qus(x).AutoSize = True
-                count = count + 1
+                lnsaquescnt = lnsaquescnt + 1
             End If
         Next x
         For x = 0 To 9
             If lbldragtype2ans(x).Visible = True Then
-                lbldragtype2ans(x).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                lbldragtype2ans(x).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 lbldragtype2ans(x).AutoSize = True
-                tmpn = tmpn + 1
+                lnsaanscnt = lnsaanscnt + 1
             End If
         Next x
         ' The max width and height fields were zeroed above. The review labels below take their
         ' size from whatever values this call leaves in mxquswt and mxqusht.
         assignwidthandheight_todragtype2ctls()
         If gblnrevbutclk = True Then
-            lblcoransrev.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+            lblcoransrev.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
             ' The correct-answer caption goes under whichever drag column is longer. For example,
             ' with 4 visible questions and 6 visible answers it sits 10 px below answer label 5.
             ' Both indexes assume the visible labels fill slots 0 upward without gaps, and that at
             ' least one question label is visible.
-            If tmpn > count Then
-                lblcoransrev.Top = lbldragtype2ans(tmpn - 1).Top + lbldragtype2ans(tmpn - 1).Height + 10
+            If lnsaanscnt > lnsaquescnt Then
+                lblcoransrev.Top = lbldragtype2ans(lnsaanscnt - 1).Top + lbldragtype2ans(lnsaanscnt - 1).Height + 10
             Else
-                lblcoransrev.Top = lbldragtype2qus(count - 1).Top + lbldragtype2qus(count - 1).Height + 10
+                lblcoransrev.Top = lbldragtype2qus(lnsaquescnt - 1).Top + lbldragtype2qus(lnsaquescnt - 1).Height + 10
             End If
             For x = 0 To 9
                 If lbldragtype2qusrev(x).Visible = True Then
-                    lbldragtype2qusrev(x).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                    lbldragtype2qusrev(x).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                     lbldragtype2qusrev(x).Size = New System.Drawing.Size(mxquswt, mxqusht)
                     If x = 0 Then
                         lbldragtype2qusrev(x).Left = lblcoransrev.Left
@@ -58,13 +58,13 @@ Partial Public Class frmexam
                         lbldragtype2qusrev(x).Left = lbldragtype2qusrev(x - 1).Left
                         lbldragtype2qusrev(x).Top = lbldragtype2qusrev(x - 1).Top + lbldragtype2qusrev(x - 1).Height + 10
                     End If
-                    tmpres = tmpres + 1
+                    lnrevquescnt = lnrevquescnt + 1
 
                 End If
             Next x
             For x = 0 To 9
                 If lbldragtype2ansrev(x).Visible = True Then
-                    lbldragtype2ansrev(x).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                    lbldragtype2ansrev(x).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                     ' Answer review labels use the question label size, so both review columns
                     ' have the same box size.
                     lbldragtype2ansrev(x).Size = New System.Drawing.Size(mxquswt, mxqusht)
@@ -78,30 +78,30 @@ Partial Public Class frmexam
                         lbldragtype2ansrev(x).Left = lbldragtype2ansrev(x - 1).Left
                         lbldragtype2ansrev(x).Top = lbldragtype2ansrev(x - 1).Top + lbldragtype2ansrev(x - 1).Height + 10
                     End If
-                    tmpres1 = tmpres1 + 1
+                    lnrevanscnt = lnrevanscnt + 1
                 End If
             Next x
         ElseIf gblnResOpen = True Then
-            tmpres = 0
-            tmpres1 = 0
+            lnrevquescnt = 0
+            lnrevanscnt = 0
             If strQuestType = "DT2" Then
                 If checkansfor_dragdroptype2ques() = False Then
-                    lblcoransrev.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
-                    If tmpn > count Then
-                        lblcoransrev.Top = lbldragtype2ans(tmpn - 1).Top + lbldragtype2ans(tmpn - 1).Height + 10
+                    lblcoransrev.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
+                    If lnsaanscnt > lnsaquescnt Then
+                        lblcoransrev.Top = lbldragtype2ans(lnsaanscnt - 1).Top + lbldragtype2ans(lnsaanscnt - 1).Height + 10
                     Else
-                        lblcoransrev.Top = lbldragtype2qus(count - 1).Top + lbldragtype2qus(count - 1).Height + 10
+                        lblcoransrev.Top = lbldragtype2qus(lnsaquescnt - 1).Top + lbldragtype2qus(lnsaquescnt - 1).Height + 10
                     End If
                     setfontfordragtype2ctlsinresmode()
                 Else
                 End If
             ElseIf strQuestType = "DT3" Then
                 If checkansfor_dragdroptype3ques() = False Then
-                    lblcoransrev.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
-                    If tmpn > count Then
-                        lblcoransrev.Top = lbldragtype2ans(tmpn - 1).Top + lbldragtype2ans(tmpn - 1).Height + 10
+                    lblcoransrev.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
+                    If lnsaanscnt > lnsaquescnt Then
+                        lblcoransrev.Top = lbldragtype2ans(lnsaanscnt - 1).Top + lbldragtype2ans(lnsaanscnt - 1).Height + 10
                     Else
-                        lblcoransrev.Top = lbldragtype2qus(count - 1).Top + lbldragtype2qus(count - 1).Height + 10
+                        lblcoransrev.Top = lbldragtype2qus(lnsaquescnt - 1).Top + lbldragtype2qus(lnsaquescnt - 1).Height + 10
                     End If
                     setfontfordragtype2ctlsinresmode()
                 Else
@@ -115,12 +115,12 @@ Partial Public Class frmexam
     ''' already been placed and given its font.
     ''' </summary>
     Private Sub setfontfordragtype2ctlsinresmode()
-        Dim count As Integer = 0
-        Dim tmpres As Integer = 0
+        Dim lnrevquescnt As Integer = 0
+        Dim lnrevanscnt As Integer = 0
         Dim x As Integer
         For x = 0 To 9
             If lbldragtype2qusrev(x).Visible = True Then
-                lbldragtype2qusrev(x).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                lbldragtype2qusrev(x).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 lbldragtype2qusrev(x).Size = New System.Drawing.Size(mxquswt, mxqusht)
                 If x = 0 Then
                     lbldragtype2qusrev(x).Left = lblcoransrev.Left
@@ -129,13 +129,13 @@ Partial Public Class frmexam
                     lbldragtype2qusrev(x).Left = lbldragtype2qusrev(x - 1).Left
                     lbldragtype2qusrev(x).Top = lbldragtype2qusrev(x - 1).Top + lbldragtype2qusrev(x - 1).Height + 10
                 End If
-                count = count + 1
+                lnrevquescnt = lnrevquescnt + 1
 
             End If
         Next x
         For x = 0 To 9
             If lbldragtype2ansrev(x).Visible = True Then
-                lbldragtype2ansrev(x).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                lbldragtype2ansrev(x).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 lbldragtype2ansrev(x).Size = New System.Drawing.Size(mxquswt, mxqusht)
                 If x = 0 Then
                     lbldragtype2ansrev(x).Left = lbldragtype2qusrev(0).Left + lbldragtype2qusrev(0).Width + 100
@@ -144,7 +144,7 @@ Partial Public Class frmexam
                     lbldragtype2ansrev(x).Left = lbldragtype2ansrev(x - 1).Left
                     lbldragtype2ansrev(x).Top = lbldragtype2ansrev(x - 1).Top + lbldragtype2ansrev(x - 1).Height + 10
                 End If
-                tmpres = tmpres + 1
+                lnrevanscnt = lnrevanscnt + 1
             End If
         Next x
     End Sub
@@ -156,7 +156,7 @@ Partial Public Class frmexam
     Private Sub vscrques_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim x As Integer
         Dim count As Integer
-        Dim y As Integer
+        Dim lnsaquescnt As Integer
         ' After a vertical scroll the answer labels are restacked from the question label down.
         ' Each option sits 5 px under the previous one, and the first sits 10 px under the
         ' question.
@@ -167,14 +167,14 @@ Partial Public Class frmexam
                         lblmcsaans(x).Top = lblmcsaques.Top + lblmcsaques.Height + 10
                         ' The radio button is nudged down 5 px for font sizes 12 and 14 and 2 px
                         ' otherwise, so it stays level with the first line of its answer text.
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             rdomcsa(x).Top = lblmcsaans(x).Top + 5
                         Else
                             rdomcsa(x).Top = lblmcsaans(x).Top + 2
                         End If
                     Else
                         lblmcsaans(x).Top = lblmcsaans(x - 1).Top + lblmcsaans(x - 1).Height + 5
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             rdomcsa(x).Top = lblmcsaans(x).Top + 5
                         Else
                             rdomcsa(x).Top = lblmcsaans(x).Top + 2
@@ -186,14 +186,14 @@ Partial Public Class frmexam
                 For x = 0 To intansopt - 1
                     If x = 0 Then
                         lblmcsaans(x).Top = lblmcsaques.Top + lblmcsaques.Height + 10
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             chkmcma(x).Top = lblmcsaans(x).Top + 5
                         Else
                             chkmcma(x).Top = lblmcsaans(x).Top + 2
                         End If
                     Else
                         lblmcsaans(x).Top = lblmcsaans(x - 1).Top + lblmcsaans(x - 1).Height + 5
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             chkmcma(x).Top = lblmcsaans(x).Top + 5
                         Else
                             chkmcma(x).Top = lblmcsaans(x).Top + 2
@@ -230,10 +230,10 @@ Partial Public Class frmexam
             Next x
             If gblnrevbutclk = True Then
                 count = 0
-                y = 0
+                lnsaquescnt = 0
                 For x = 0 To 9
                     If lbldragtype2qus(x).Visible = True Then
-                        y = y + 1
+                        lnsaquescnt = lnsaquescnt + 1
                     End If
                     If lbldragtype2ans(x).Visible = True Then
                         count = count + 1
@@ -244,10 +244,10 @@ Partial Public Class frmexam
                 ' The caption goes under the last visible label of the longer column, found by
                 ' counting visible labels. This assumes they are contiguous from index 0 and at
                 ' least one question label is visible.
-                If count > y Then
+                If count > lnsaquescnt Then
                     lblcoransrev.Top = lbldragtype2ans(count - 1).Top + lbldragtype2ans(count - 1).Height + 10
                 Else
-                    lblcoransrev.Top = lbldragtype2qus(y - 1).Top + lbldragtype2qus(y - 1).Height + 10
+                    lblcoransrev.Top = lbldragtype2qus(lnsaquescnt - 1).Top + lbldragtype2qus(lnsaquescnt - 1).Height + 10
                 End If
                 count = 0
 
@@ -274,20 +274,20 @@ Partial Public Class frmexam
             ElseIf gblnResOpen = True Then
                 If checkansfor_dragdroptype2ques() = False Then
                     count = 0
-                    y = 0
+                    lnsaquescnt = 0
                     For x = 0 To 9
                         If lbldragtype2qus(x).Visible = True Then
-                            y = y + 1
+                            lnsaquescnt = lnsaquescnt + 1
                         End If
                         If lbldragtype2ans(x).Visible = True Then
                             count = count + 1
                         End If
                     Next x
                     ' The caption goes under the longer column, as in review mode.
-                    If count > y Then
+                    If count > lnsaquescnt Then
                         lblcoransrev.Top = lbldragtype2ans(count - 1).Top + lbldragtype2ans(count - 1).Height + 10
                     Else
-                        lblcoransrev.Top = lbldragtype2qus(y - 1).Top + lbldragtype2qus(y - 1).Height + 10
+                        lblcoransrev.Top = lbldragtype2qus(lnsaquescnt - 1).Top + lbldragtype2qus(lnsaquescnt - 1).Height + 10
                     End If
                     count = 0
 

@@ -271,15 +271,15 @@ Partial Public Class frmexam
         Return strexplnfilename
     End Function
     Private Sub butfont10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butfont10.Click
-        strsize = 10
-        prevstrsize = strsize
-        gintfontsize = strsize
+        intfontsize = 10
+        intprevfontsize = intfontsize
+        gintfontsize = intfontsize
 
         ' Testlets are left out here because setfontfortestlettypeques sets their fonts itself.
         If strQuestType = "S" Or strQuestType = "M" Or strQuestType = "SIM" Or _
               strQuestType = "SML" Or strQuestType = "DT2" Or strQuestType = "DT3" Or strQuestType = "SIM1" Or _
             strQuestType = "DT1" Then
-            lblmcsaques.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+            lblmcsaques.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
         End If
 
         Select Case strQuestType
@@ -298,14 +298,14 @@ Partial Public Class frmexam
 
     End Sub
     Private Sub butfont12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butfont12.Click
-        strsize = 12
-        prevstrsize = strsize
-        gintfontsize = strsize
+        intfontsize = 12
+        intprevfontsize = intfontsize
+        gintfontsize = intfontsize
 
         If strQuestType = "S" Or strQuestType = "M" Or strQuestType = "SIM" Or _
             strQuestType = "SML" Or strQuestType = "DT2" Or strQuestType = "DT3" Or strQuestType = "SIM1" Or _
             strQuestType = "DT1" Then
-            lblmcsaques.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+            lblmcsaques.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
 
         End If
 
@@ -323,13 +323,13 @@ Partial Public Class frmexam
     End Sub
 
     Private Sub butfont14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butfont14.Click
-        strsize = 14
-        prevstrsize = strsize
-        gintfontsize = strsize
+        intfontsize = 14
+        intprevfontsize = intfontsize
+        gintfontsize = intfontsize
         If strQuestType = "S" Or strQuestType = "M" Or strQuestType = "SIM" Or _
            strQuestType = "SML" Or strQuestType = "DT2" Or strQuestType = "DT3" Or strQuestType = "SIM1" Or _
            strQuestType = "DT1" Then
-            lblmcsaques.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+            lblmcsaques.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
         End If
         Select Case strQuestType
             Case "S"

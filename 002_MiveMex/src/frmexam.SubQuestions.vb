@@ -33,7 +33,7 @@ Partial Public Class frmexam
                 modcon.rdotestsim(i).AutoSize = True
                 modcon.rdotestsim(i).BackColor = Color.Snow
                 modcon.rdotestsim(i).Size = New Size(100, 20)
-                modcon.rdotestsim(i).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                modcon.rdotestsim(i).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 modcon.rdotestsim(i).Left = modcon.lbltestsimsubques.Left
                 modcon.rdotestsim(i).Text = rstrd(1)
                 ' Tag keeps the AnsId from column 0 and the option text comes from column 1.
@@ -81,7 +81,7 @@ Partial Public Class frmexam
                 modcon.chktestsim(i).AutoSize = True
                 modcon.chktestsim(i).BackColor = Color.Snow
                 modcon.chktestsim(i).Size = New Size(87, 20)
-                modcon.chktestsim(i).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                modcon.chktestsim(i).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 modcon.chktestsim(i).Left = modcon.lbltestsimsubques.Left
                 modcon.chktestsim(i).Text = rstrd(1)
                 modcon.chktestsim(i).Tag = rstrd(0)
@@ -149,7 +149,7 @@ Partial Public Class frmexam
                 modcon.rdotestsim(i).AutoSize = True
                 modcon.rdotestsim(i).BackColor = Color.Snow
                 modcon.rdotestsim(i).Size = New Size(100, 20)
-                modcon.rdotestsim(i).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                modcon.rdotestsim(i).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 modcon.rdotestsim(i).Left = modcon.lbltestsimsubques.Left
                 modcon.rdotestsim(i).Text = rstrd(1)
                 modcon.rdotestsim(i).Tag = rstrd(0)
@@ -175,7 +175,7 @@ Partial Public Class frmexam
                 modcon.chktestsim(i).AutoSize = True
                 modcon.chktestsim(i).BackColor = Color.Snow
                 modcon.chktestsim(i).Size = New Size(87, 20)
-                modcon.chktestsim(i).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                modcon.chktestsim(i).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                 modcon.chktestsim(i).Left = modcon.lbltestsimsubques.Left
                 modcon.chktestsim(i).Text = rstrd(1)
                 modcon.chktestsim(i).Tag = rstrd(0)
@@ -214,7 +214,7 @@ Partial Public Class frmexam
             modcon.buttestsimques(c).Name = "buttestsimques" & c + 1
             modcon.buttestsimques(c).Visible = False
             modcon.buttestsimques(c).Enabled = False
-            modcon.buttestsimques(c).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+            modcon.buttestsimques(c).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
             modcon.buttestsimques(c).Size = New Size(40, 27)
             modcon.buttestsimques(c).BackColor = Color.FromKnownColor(KnownColor.Control)
             modcon.buttestsimques(c).AutoSize = True
@@ -255,10 +255,10 @@ Partial Public Class frmexam
                 For i = 0 To nooftestqus - 1
                     If scsubqid = modcon.buttestsimques(i).Text Then
                         modcon.buttestsimques(i).BackColor = Color.PaleGreen
-                        modcon.buttestsimques(i).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                        modcon.buttestsimques(i).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                     Else
                         modcon.buttestsimques(i).BackColor = Color.FromKnownColor(KnownColor.Control)
-                        modcon.buttestsimques(i).Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+                        modcon.buttestsimques(i).Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
                     End If
                 Next
                 populatetestletsubquesandans(scsubqid)
@@ -314,8 +314,7 @@ Partial Public Class frmexam
     ''' explanation and notes buttons, and shows the question counter.
     ''' </summary>
     Private Sub procto_dispstatus()
-        ' This local expconf hides the field of the same name, so the field is not changed here.
-        Dim expconf As String
+        Dim strexpn As String
         Dim rstcmd As OleDbCommand
         Dim rstrd As OleDbDataReader
         Dim j As Integer
@@ -324,11 +323,11 @@ Partial Public Class frmexam
         butreview.Enabled = False
         butshowans.Enabled = False
         butreset.Enabled = False
-        expconf = fetchexplnfromquestbl()
+        strexpn = fetchexplnfromquestbl()
         If butflashcard.Visible = False Then butflashcard.Visible = True
         ' Explanation is enabled only when the text is neither empty nor "NA" and the type is not
         ' SIM, SML, DT1 or SIM1. The caption is "Explanation" in every case.
-        If expconf <> "" And expconf <> "NA" Then
+        If strexpn <> "" And strexpn <> "NA" Then
             If strQuestType <> "SIM" And strQuestType <> "SML" And strQuestType <> "DT1" And strQuestType <> "SIM1" Then
                 butflashcard.Enabled = True
                 butflashcard.Text = "Explanation"
@@ -499,7 +498,7 @@ Partial Public Class frmexam
             ' width - 50, and its height of 0 means no height limit, so long text wraps.
             lblexplnrev.Size = New Size(lenofexpln, lenofexpln)
             lblexplnrev.AutoSize = True
-            lblexplnrev.Font = New Font("Microsoft Sans Serif", strsize, FontStyle.Regular)
+            lblexplnrev.Font = New Font("Microsoft Sans Serif", intfontsize, FontStyle.Regular)
             lblexplnrev.Text = ""
             panelques.Controls.Add(lblexplnrev)
             ' The label is added empty and gets text only when an explanation exists, so "NA" or

@@ -7,7 +7,7 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub vscrques_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
         Dim intcount As Integer
-        Dim introwheight As Integer
+        Dim intquscount As Integer
         Dim intreviewctr As Integer
 
         If strQuestType = "S" Or strQuestType = "M" Then
@@ -18,14 +18,14 @@ Partial Public Class frmexam
                         ' below the previous one. The option button is set 5 lower at sizes 12 and
                         ' 14, and 2 lower otherwise, to line up with the label text.
                         lblmcsaans(intcount).Top = lblmcsaques.Top + lblmcsaques.Height + 10
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             rdomcsa(intcount).Top = lblmcsaans(intcount).Top + 5
                         Else
                             rdomcsa(intcount).Top = lblmcsaans(intcount).Top + 2
                         End If
                     Else
                         lblmcsaans(intcount).Top = lblmcsaans(intcount - 1).Top + lblmcsaans(intcount - 1).Height + 5
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             rdomcsa(intcount).Top = lblmcsaans(intcount).Top + 5
                         Else
                             rdomcsa(intcount).Top = lblmcsaans(intcount).Top + 2
@@ -37,7 +37,7 @@ Partial Public Class frmexam
                 For intcount = 0 To intansopt - 1
                     If intcount = 0 Then
                         lblmcsaans(intcount).Top = lblmcsaques.Top + lblmcsaques.Height + 10
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             chkmcma(intcount).Top = lblmcsaans(intcount).Top + 5
                         Else
                             chkmcma(intcount).Top = lblmcsaans(intcount).Top + 2
@@ -45,7 +45,7 @@ Partial Public Class frmexam
 
                     Else
                         lblmcsaans(intcount).Top = lblmcsaans(intcount - 1).Top + lblmcsaans(intcount - 1).Height + 5
-                        If strsize = 12 Or strsize = 14 Then
+                        If intfontsize = 12 Or intfontsize = 14 Then
                             chkmcma(intcount).Top = lblmcsaans(intcount).Top + 5
                         Else
                             chkmcma(intcount).Top = lblmcsaans(intcount).Top + 2
@@ -82,15 +82,15 @@ Partial Public Class frmexam
             Next intcount
             If gblnrevbutclk Then
                 intreviewctr = 0
-                introwheight = 0
+                intquscount = 0
                 ' The count of visible rows minus one is used as the index of the last row. This
                 ' assumes the visible rows are indexes 0 to n-1 and that n is at least 1.
                 For intcount = 0 To 9
                     If lbldragtype2qus(intcount).Visible Then
-                        introwheight = introwheight + 1
+                        intquscount = intquscount + 1
                     End If
                 Next intcount
-                lblcoransrev.Top = lbldragtype2qus(introwheight - 1).Top + lbldragtype2qus(introwheight - 1).Height + 10
+                lblcoransrev.Top = lbldragtype2qus(intquscount - 1).Top + lbldragtype2qus(intquscount - 1).Height + 10
                 For intcount = 0 To 9
                     If lbldragtype2qusrev(intcount).Visible Then
                         If intcount = 0 Then
@@ -112,16 +112,16 @@ Partial Public Class frmexam
                 lblexplnrev.Top = lbldragtype2qusrev(intreviewctr - 1).Top + lbldragtype2qusrev(intreviewctr - 1).Height + 10
             ElseIf gblnResOpen Then
                 intreviewctr = 0
-                introwheight = 0
+                intquscount = 0
                 ' With results open, the correct-answer block is laid out only when the drag-drop
                 ' check returns False.
                 If Not checkansfor_dragdroptype2ques() Then
                     For intcount = 0 To 9
                         If lbldragtype2qus(intcount).Visible Then
-                            introwheight = introwheight + 1
+                            intquscount = intquscount + 1
                         End If
                     Next intcount
-                    lblcoransrev.Top = lbldragtype2qus(introwheight - 1).Top + lbldragtype2qus(introwheight - 1).Height + 10
+                    lblcoransrev.Top = lbldragtype2qus(intquscount - 1).Top + lbldragtype2qus(intquscount - 1).Height + 10
                     For intcount = 0 To 9
                         If lbldragtype2qusrev(intcount).Visible Then
                             If intcount = 0 Then
@@ -319,16 +319,16 @@ Partial Public Class frmexam
         End If
     End Sub
 
-    Public Sub procfor_datagrdreviewclk(ByVal intcurqid As Short)
+    Public Sub procfor_datagrdreviewclk(ByVal intcurquesind As Short)
         ' Removes the controls for the type currently shown, so it has to run before the new
         ' question is displayed.
         remove_controls(strQuestType)
         ' OLE DB matches "?" parameters by position, not by name, so the order of the parameters
         ' must follow the placeholders.
         Dim qidcmd As New OleDb.OleDbCommand("SELECT QId FROM QuestIds where [Index] = ?", con)
-        qidcmd.Parameters.AddWithValue("@Index", intcurqid)
+        qidcmd.Parameters.AddWithValue("@Index", intcurquesind)
         Dim sqlqrdr As OleDb.OleDbDataReader = qidcmd.ExecuteReader()
-        ' Expects a QuestIds row for intcurqid. The first row is read without checking the result
+        ' Expects a QuestIds row for intcurquesind. The first row is read without checking the result
         ' of Read.
         sqlqrdr.Read()
         procto_dispquesandansoption(sqlqrdr.Item(0))
@@ -524,14 +524,14 @@ Partial Public Class frmexam
         End If
         ' The chosen item is converted to a whole point size. gintfontsize keeps it so later
         ' questions use it too.
-        strsize = lstsize.SelectedItem
-        prevstrsize = strsize
+        intfontsize = lstsize.SelectedItem
+        intprevfontsize = intfontsize
 
-        gintfontsize = strsize
+        gintfontsize = intfontsize
         ' Only these types use lblmcsaques for the question text. Testlet questions set their own
         ' labels.
         If strQuestType = "S" Or strQuestType = "M" Or strQuestType = "SIM" Or strQuestType = "SML" Or strQuestType = "DT2" Or strQuestType = "DT3" Or strQuestType = "SIM1" Or strQuestType = "DT1" Then
-            lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+            lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         End If
 
         Select Case strQuestType
@@ -555,8 +555,8 @@ Partial Public Class frmexam
         Dim intcount As Integer
         For intcount = 0 To UBound(rdomcsa, 1)
 
-            rdomcsa(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
-            lblmcsaans(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+            rdomcsa(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
+            lblmcsaans(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
             If intcount = 0 Then
                 If pictestletques.Visible Then
                     lblmcsaans(intcount).Top = pictestletques.Top + pictestletques.Height + 10
@@ -581,8 +581,8 @@ Partial Public Class frmexam
         Dim intcount As Integer
         For intcount = 0 To UBound(chkmcma, 1)
 
-            chkmcma(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
-            lblmcsaans(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+            chkmcma(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
+            lblmcsaans(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
             If intcount = 0 Then
                 If pictestletques.Visible Then
                     lblmcsaans(intcount).Top = pictestletques.Top + pictestletques.Height + 10
@@ -608,22 +608,22 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub setfontfortestlettypeques()
         Dim intcount As Integer
-        lbltestletques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
-        lbltestletquesdes.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
-        lbltestsimsubques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+        lbltestletques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
+        lbltestletquesdes.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
+        lbltestsimsubques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         lbltestletques.Top = lbltestletquesdes.Top + lbltestletquesdes.Height
         pictestletques.Top = lbltestletques.Top + lbltestletques.Height
 
         For intcount = 0 To UBound(buttestsimques, 1) - 1
-            buttestsimques(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+            buttestsimques(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         Next intcount
         If subqtype = "S" Then
             For intcount = 0 To UBound(rdotestsim, 1)
-                rdotestsim(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+                rdotestsim(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
             Next intcount
         ElseIf subqtype = "M" Then
             For intcount = 0 To UBound(chktestsim, 1)
-                chktestsim(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+                chktestsim(intcount).Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
             Next intcount
         End If
     End Sub
@@ -633,12 +633,12 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub mnusetdeffont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnusetdeffont.Click
         lstsize.Visible = False
-        strsize = 12
-        prevstrsize = strsize
+        intfontsize = 12
+        intprevfontsize = intfontsize
 
-        gintfontsize = strsize
+        gintfontsize = intfontsize
         If strQuestType = "S" Or strQuestType = "M" Or strQuestType = "SIM" Or strQuestType = "SML" Or strQuestType = "DT2" Or strQuestType = "DT3" Or strQuestType = "SIM1" Or strQuestType = "DT1" Then
-            lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", strsize, System.Drawing.FontStyle.Regular)
+            lblmcsaques.Font = New System.Drawing.Font("Microsoft Sans Serif", intfontsize, System.Drawing.FontStyle.Regular)
         End If
 
         Select Case strQuestType

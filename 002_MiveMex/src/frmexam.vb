@@ -44,9 +44,9 @@ Partial Public Class frmexam
     Friend WithEvents picfullscreen As System.Windows.Forms.PictureBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     ''' <summary>
-    ''' A Short, like mintCurQuesInd, so a question id kept here cannot exceed 32767.
+    ''' A Short, like mintCurQuesInd, so a question index kept here cannot exceed 32767.
     ''' </summary>
-    Private IntPrevQuestionId As Short
+    Private mintPrevQuesInd As Short
     Private strQuestType As String
     Private intansopt As Integer
     Private mblnExhClk As Boolean
@@ -61,8 +61,8 @@ Partial Public Class frmexam
     Private mintExamHrs As Short
     Private mintExamMins As Short
     Private mintExamSec As Short
-    Private strsize As Integer
-    Private prevstrsize As Integer
+    Private intfontsize As Integer
+    Private intprevfontsize As Integer
     Private blnprevdisabled As Boolean
     Private nooftestqus As Integer
     Friend scsubqid As Integer
