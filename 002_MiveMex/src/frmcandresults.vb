@@ -34,12 +34,9 @@ Public Class frmcandresults
 
     End Sub
     Private Sub disp_suserdet()
-        Dim strselect As String
-
         Dim ctr As Integer
-        strselect = gstrsuser
         Dim da As New OleDbDataAdapter("SELECT [Index],CandidateName FROM ResultsBrief where UserName = ? order by [Index] ", con)
-        da.SelectCommand.Parameters.AddWithValue("UserName", strselect)
+        da.SelectCommand.Parameters.AddWithValue("UserName", gstrsuser)
 
         Dim ds As New DataSet()
         da.Fill(ds, "ResultsBrief")
@@ -198,26 +195,23 @@ Public Class frmcandresults
                     ' This only tests that a network interface is up; an unreachable server still
                     ' fails below and is caught.
                     If Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable() Then
-                        Dim strrequest As HttpWebRequest
+                        Dim request As HttpWebRequest
                         Dim uri As Uri
-                        Dim stream As IO.Stream = Nothing
                         uri = New Uri(My.Settings.ReportUrl)
-                        strrequest = WebRequest.Create(uri)
-                        Dim strmailid As String = ""
-                        strmailid = stremailid
+                        request = WebRequest.Create(uri)
                         Dim strfilename As String = ""
                         strfilename = strfname & ".txt"
                         ' Each value is URL-encoded so that '&' or '=' inside the report text
                         ' cannot split the form fields.
-                        Dim strdata As String = "data=" + WebUtility.UrlEncode(strcont) + "&filename=" + WebUtility.UrlEncode(strfilename) + "&email=" + WebUtility.UrlEncode(strmailid)
+                        Dim strdata As String = "data=" + WebUtility.UrlEncode(strcont) + "&filename=" + WebUtility.UrlEncode(strfilename) + "&email=" + WebUtility.UrlEncode(stremailid)
                         Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(strdata)
                         ' Method and ContentType must be set before GetRequestStream is called.
-                        strrequest.Method = "POST"
-                        strrequest.ContentType = "application/x-www-form-urlencoded"
-                        Dim dataStream As IO.Stream = strrequest.GetRequestStream()
+                        request.Method = "POST"
+                        request.ContentType = "application/x-www-form-urlencoded"
+                        Dim dataStream As IO.Stream = request.GetRequestStream()
                         dataStream.Write(byteArray, 0, byteArray.Length)
                         dataStream.Close()
-                        Dim response As WebResponse = strrequest.GetResponse()
+                        Dim response As WebResponse = request.GetResponse()
 
                         dataStream = response.GetResponseStream()
 

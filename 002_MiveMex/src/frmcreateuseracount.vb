@@ -16,8 +16,8 @@ Public Class frmcreateuseracount
         Dim cmd As OleDbCommand
         Dim sdr As OleDbDataReader
         Dim sql As String
-        Dim t As Short
-        Dim t1 As Short
+        Dim intmaxcandid As Short
+        Dim intnewcandid As Short
         candname = txtcandname.Text
         emailid = txtemailid.Text
         passwd = txtpasswd.Text
@@ -26,20 +26,20 @@ Public Class frmcreateuseracount
         sdr = cmd.ExecuteReader
         If sdr.HasRows Then
             sdr.Read()
-            t = IIf(IsDBNull(sdr(0)), 0, sdr.Item(0))
+            intmaxcandid = IIf(IsDBNull(sdr(0)), 0, sdr.Item(0))
         End If
         sdr.Close()
-        t1 = t + 1
+        intnewcandid = intmaxcandid + 1
         sql = "insert into multiuser_login(candid,candname,emailid,passwd) values(?,?,?,?)"
         cmd = New OleDbCommand(sql, con)
-        cmd.Parameters.AddWithValue("@candid", t1)
+        cmd.Parameters.AddWithValue("@candid", intnewcandid)
         cmd.Parameters.AddWithValue("@candname", candname)
         cmd.Parameters.AddWithValue("@emailid", emailid)
         cmd.Parameters.AddWithValue("@passwd", hash_passwd(passwd))
         cmd.ExecuteNonQuery()
-        Dim i As Short
-        i = MsgBox("User account created successfully" & vbCrLf & "Do you want to create one more user account?", MsgBoxStyle.YesNo)
-        If i = vbYes Then
+        Dim retvalue As Short
+        retvalue = MsgBox("User account created successfully" & vbCrLf & "Do you want to create one more user account?", MsgBoxStyle.YesNo)
+        If retvalue = vbYes Then
             txtcandname.Text = ""
             txtemailid.Text = ""
             txtpasswd.Text = ""
@@ -128,7 +128,7 @@ Public Class frmcreateuseracount
             e.Handled = True
         End If
         If e.KeyChar = "." Then
-            If CType(sender, TextBox).TextLength > 0 Then
+            If o.TextLength > 0 Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -136,7 +136,7 @@ Public Class frmcreateuseracount
         End If
 
         If e.KeyChar = "@" Then
-            If CType(sender, TextBox).TextLength > 0 And (o.Text.IndexOf("@") < 0) Then
+            If o.TextLength > 0 And (o.Text.IndexOf("@") < 0) Then
                 e.Handled = False
             Else
                 e.Handled = True

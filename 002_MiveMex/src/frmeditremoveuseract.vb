@@ -45,7 +45,7 @@ Public Class frmeditremoveuseract
     Private Sub butedit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butedit.Click
         Dim cmd As OleDbCommand
         Dim i As Integer
-        Dim cantname As String, emailid As String, passwd As String
+        Dim candname As String, emailid As String, passwd As String
         Dim candid As Integer
 
         For i = 0 To dgeditremuseract.Rows.Count - 1
@@ -56,7 +56,7 @@ Public Class frmeditremoveuseract
                 dgeditremuseract.BeginEdit(False)
                 Exit Sub
             End If
-            cantname = CStr(dgeditremuseract.Rows(i).Cells(1).Value)
+            candname = CStr(dgeditremuseract.Rows(i).Cells(1).Value)
             If IsDBNull(dgeditremuseract.Rows(i).Cells(2).Value) Then
                 MsgBox("email id cannot be blank")
                 dgeditremuseract.CurrentCell = dgeditremuseract(2, i)
@@ -74,7 +74,7 @@ Public Class frmeditremoveuseract
             ' The grid holds the stored hash; a password typed over it is hashed before it is kept.
             If passwd <> CStr(CType(dgeditremuseract.Rows(i).DataBoundItem, DataRowView).Row(3, DataRowVersion.Original)) Then passwd = hash_passwd(passwd)
             cmd = New OleDbCommand("update multiuser_login set candname=?, emailid=?,passwd=? where candid=?", modcon.con)
-            cmd.Parameters.AddWithValue("@candname", cantname)
+            cmd.Parameters.AddWithValue("@candname", candname)
             cmd.Parameters.AddWithValue("@emailid", emailid)
             cmd.Parameters.AddWithValue("@passwd", passwd)
             cmd.Parameters.AddWithValue("@candid", candid)

@@ -1151,7 +1151,7 @@ Public Class frmmode
         Dim intNewques As Short
         Dim intStartno As Short
 
-        Dim intQuesNotaken As Short
+        Dim intcattotques As Short
 
         intTotalQuest = 0
 
@@ -1169,14 +1169,14 @@ Public Class frmmode
                 intNewques = datagrdcustomize.Rows(i).Cells(2).Value
 
             Else
-                intQuesNotaken = datagrdcustomize.Rows(i).Cells(2).Value
+                intcattotques = datagrdcustomize.Rows(i).Cells(2).Value
 
                 intNewques = datagrdcustomize.Rows(i).Cells(3).Value
 
                 intStartno = datagrdcustomize.Rows(i).Cells(4).Value
 
                 ' Counts above the category total are rejected before the start is examined.
-                If intNewques > intQuesNotaken Then
+                If intNewques > intcattotques Then
                     MsgBox("Number of question selected cannot be greater than total number of question in row " & i + 1 _
                         & vbCrLf & "of column 4", MsgBoxStyle.OkOnly)
 
@@ -1196,7 +1196,7 @@ Public Class frmmode
                     ' The last requested question is start + count - 1. With 20 questions, start
                     ' 15 and count 6 ends at 20 and passes, while count 7 ends at 21 and is
                     ' rejected.
-                    If (intNewques + intStartno) - 1 > intQuesNotaken Then
+                    If (intNewques + intStartno) - 1 > intcattotques Then
                         MsgBox("Sufficient questions are not available check row " & i + 1 & " of column 4 and 5" _
                             , MsgBoxStyle.OkOnly)
 

@@ -54,15 +54,15 @@ Public Class frmmultiuserlogin
             gstrmuser = cbousername.Text 'to be used in other forms
 
             'code to store rem_passwd
-            Dim cmduser_ As OleDbCommand
+            Dim cmdrempass As OleDbCommand
             If Me.chkrempass.Checked = True Then
-                cmduser_ = New OleDbCommand("update multiuser_login set rempasswd=Yes where candname=?", con)
-                cmduser_.Parameters.AddWithValue("@candname", cbousername.Text)
-                cmduser_.ExecuteNonQuery()
+                cmdrempass = New OleDbCommand("update multiuser_login set rempasswd=Yes where candname=?", con)
+                cmdrempass.Parameters.AddWithValue("@candname", cbousername.Text)
+                cmdrempass.ExecuteNonQuery()
             ElseIf Me.chkrempass.Checked = False Then
-                cmduser_ = New OleDbCommand("update multiuser_login set rempasswd=No where candname=?", con)
-                cmduser_.Parameters.AddWithValue("@candname", cbousername.Text)
-                cmduser_.ExecuteNonQuery()
+                cmdrempass = New OleDbCommand("update multiuser_login set rempasswd=No where candname=?", con)
+                cmdrempass.Parameters.AddWithValue("@candname", cbousername.Text)
+                cmdrempass.ExecuteNonQuery()
             End If
 
             Dim frm As New frmmode

@@ -553,11 +553,11 @@ Public Class frmsavedres
     End Sub
 
     Private Sub butdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butdelete.Click
-        Dim rowCount As Integer
+        Dim introwdeleted As Integer
         Dim i As Integer
         Dim cmd As OleDb.OleDbCommand
         Dim reader As OleDb.OleDbDataReader
-        rowCount = -1
+        introwdeleted = -1
         Dim strfrmdb As String
         Dim elesel As Integer 'this is considered as the element deleted for view purposes it had to be done
         ' An empty grid exits before the confirmation prompt.
@@ -576,7 +576,7 @@ Public Class frmsavedres
             If i < dgsavedres.Rows.Count Then
                 If (dgsavedres.Rows(i).Selected) Then
                     elesel = dgsavedres.CurrentRow.Index
-                    rowCount = i
+                    introwdeleted = i
                     If gblnmuser Then
                         cmd = New OleDb.OleDbCommand("select FileName FROM Muser_ResultsBrief where UserName=? and [Index]=" & gintcid, con)
                     Else
@@ -612,8 +612,8 @@ Public Class frmsavedres
             End If
         Next
         'now check if any row is deleted at all and enable the viewing of the exam results
-        If rowCount = -1 Then
-            ' rowCount stays -1 only when no row was selected.
+        If introwdeleted = -1 Then
+            ' introwdeleted stays -1 only when no row was selected.
             MsgBox("Please select a row to delete")
         Else
         End If

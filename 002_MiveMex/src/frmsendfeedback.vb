@@ -111,7 +111,6 @@ Public Class frmsendfeedback
                 ' TLS 1.2.
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
-                Dim mystream As System.IO.Stream = Nothing
                 Dim myuri As New Uri(My.Settings.FeedbackUrl)
                 Dim mywebrequest As HttpWebRequest
                 mywebrequest = DirectCast(HttpWebRequest.Create(myuri), HttpWebRequest)
@@ -124,17 +123,17 @@ Public Class frmsendfeedback
 
                 mywebrequest.Method = "POST" 'Define the method
                 mywebrequest.ContentType = "application/x-www-form-urlencoded"
-                Dim requestStream As System.IO.Stream = mywebrequest.GetRequestStream 'Send the post data in bytes 
-                requestStream.Write(bytedata, 0, bytedata.Length)
-                requestStream.Close()
+                Dim dataStream As System.IO.Stream = mywebrequest.GetRequestStream 'Send the post data in bytes 
+                dataStream.Write(bytedata, 0, bytedata.Length)
+                dataStream.Close()
 
                 Dim myWebReponse As WebResponse = mywebrequest.GetResponse 'Get a response 
-                requestStream = myWebReponse.GetResponseStream
+                dataStream = myWebReponse.GetResponseStream
 
-                Dim myio As New System.IO.StreamReader(requestStream)
+                Dim myio As New System.IO.StreamReader(dataStream)
                 Dim response As String = myio.ReadToEnd
                 myio.Close()
-                requestStream.Close()
+                dataStream.Close()
                 MsgBox(response)
                 myWebReponse.Close()
 

@@ -43,19 +43,19 @@ Public Class frmsettings
         txtstartfrom.ReadOnly = True
         rdoselallques.Checked = True
         txtexamduration.Text = 180
-        Dim intres, inttempres As Int32
-        intres = fetch_bookmarkedques()
-        inttempres = fetch_incorrectques()
+        Dim intbookmarkques, intincorrectques As Int32
+        intbookmarkques = fetch_bookmarkedques()
+        intincorrectques = fetch_incorrectques()
         ' Each Clear button is disabled when its list is empty. Otherwise it keeps its enabled
         ' default.
-        If intres = 0 Then
+        If intbookmarkques = 0 Then
             butclearbookmark.Enabled = False
 
 
         Else
             butclearbookmark.Enabled = True
         End If
-        If inttempres = 0 Then
+        If intincorrectques = 0 Then
             butclearincorrectques.Enabled = False
 
         End If

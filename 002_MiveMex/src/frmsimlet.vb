@@ -178,7 +178,7 @@ Public Class frmsimlet
 
         ' The buttons sit on one row at x = 205, 251, 297, 343 and 389, which is 40 px of width
         ' plus a 6 px gap each.
-        Dim buttestsimquesltop As Integer = 205
+        Dim buttestsimquesleft As Integer = 205
         For test_simqus_button_index As Integer = 0 To 4
             buttestsimques(test_simqus_button_index) = New Button
             buttestsimques(test_simqus_button_index).Name = "buttestsimques" & test_simqus_button_index + 1
@@ -192,8 +192,8 @@ Public Class frmsimlet
             ' Bound to MouseDown rather than Click, so the handler runs on the press of any mouse
             ' button and not on a keyboard press.
             AddHandler buttestsimques(test_simqus_button_index).MouseDown, AddressOf butestsimques_click
-            buttestsimques(test_simqus_button_index).Location = New Point(buttestsimquesltop, 16)
-            buttestsimquesltop += 46
+            buttestsimques(test_simqus_button_index).Location = New Point(buttestsimquesleft, 16)
+            buttestsimquesleft += 46
         Next test_simqus_button_index
 
     End Sub

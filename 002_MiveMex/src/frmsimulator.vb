@@ -192,7 +192,7 @@ Public Class frmsimulator
         Dim acc_restofile As OleDb.OleDbCommand
         Dim rec_restofile As OleDb.OleDbDataReader
         Dim acc_updconfrtfile As OleDb.OleDbCommand
-        Dim tmprestrring As String = txtsimterminal.Text
+        Dim strterminaltext As String = txtsimterminal.Text
         Dim resfilname As String = ""
 
 
@@ -212,7 +212,7 @@ Public Class frmsimulator
             Dim fil As String
             fil = App_path() & "\Simures\" & resfilname & ".txt"
             Dim fs_restofile As New StreamWriter(fil)
-            fs_restofile.WriteLine(tmprestrring)
+            fs_restofile.WriteLine(strterminaltext)
             fs_restofile.Close()
 
             acc_updconfrtfile = New OleDb.OleDbCommand("update Simulator_Confpath set Simuresfilename='" & resfilname & "' where Qid=" & gintqid, con)
@@ -222,7 +222,7 @@ Public Class frmsimulator
             Dim fil As String
             fil = App_path() & "\Simures\" & resfilname & ".txt"
             Dim fs_restofile As New StreamWriter(fil)
-            fs_restofile.WriteLine(tmprestrring)
+            fs_restofile.WriteLine(strterminaltext)
             fs_restofile.Close()
             acc_updconfrtfile = New OleDb.OleDbCommand("update Simulator_Confpath set Simuresfilename='" & resfilname & "' where Qid=" & gintqid, con)
             acc_updconfrtfile.ExecuteNonQuery()
@@ -400,16 +400,14 @@ Public Class frmsimulator
     Private Sub show_simuquesans()
         Dim comm_simqueans As OleDb.OleDbCommand
         Dim rec_simqueans As OleDb.OleDbDataReader
-        Dim tmpcom As String
-
-        Dim ass As Object
+        Dim anstext As Object
 
         Dim j, k As Integer
         Dim cmdvl1, cmdvl2, cmdvl3, cmdvl4 As String
         If gblnrevbutclk = True Or gblnResOpen = True Then
-            ass = "Correct command for this question is as follows"
+            anstext = "Correct command for this question is as follows"
         Else
-            ass = "Commands"
+            anstext = "Commands"
         End If
 
 
@@ -422,10 +420,9 @@ Public Class frmsimulator
 
             Dim sim_cmdval As String = ""
 
-            ass = ass & vbNewLine & rec_simqueans("DevName") & rec_simqueans("cmdpmt")
+            anstext = anstext & vbNewLine & rec_simqueans("DevName") & rec_simqueans("cmdpmt")
 
-            tmpcom = rec_simqueans("Command")
-            strCmdSplit = Split(tmpcom, " ")
+            strCmdSplit = Split(rec_simqueans("Command"), " ")
             j = 0
 
             For k = 0 To UBound(strCmdSplit)
@@ -463,15 +460,15 @@ Public Class frmsimulator
 
                     rec_inncmdpath.Close()
                 Else
-                    ass = ass & strCmdSplit(k) & " "
+                    anstext = anstext & strCmdSplit(k) & " "
                 End If
             Next
 
             If sim_cmdval <> "" Then
-                ass = ass & sim_cmdval
+                anstext = anstext & sim_cmdval
             End If
             If rec_simqueans("Response") <> "NA" Then
-                ass = ass & vbNewLine & rec_simqueans("Response")
+                anstext = anstext & vbNewLine & rec_simqueans("Response")
             End If
         End While
 
@@ -480,9 +477,9 @@ Public Class frmsimulator
 
         ' In the review modes the saved response text comes before the commands.
         If gblnrevbutclk = True Or gblnResOpen = True Then
-            ass = strrevtmp & vbNewLine & ass
+            anstext = strrevtmp & vbNewLine & anstext
         End If
-        txtsimterminal.Text = ass
+        txtsimterminal.Text = anstext
 
     End Sub
     ''' <summary>
