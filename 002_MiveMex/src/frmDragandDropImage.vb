@@ -260,10 +260,9 @@ Public Class frmDragandDropImage
     ''' </summary>
     Private Sub lbldragans_dragdrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         Dim source As Label = e.Data.GetData(GetType(Label))
-        Dim sourcestring As String = source.Text
         Dim target As Label = sender
         target.BorderStyle = BorderStyle.FixedSingle
-        target.Text = sourcestring
+        target.Text = source.Text
         target.Tag = source.Tag
         target.BackColor = source.BackColor
         target.AutoSize = True
@@ -667,7 +666,7 @@ l3:
     ''' placed there.
     ''' </summary>
     Private Sub saveansselected()
-        Dim intctr1, intctr, intansval, intansvalselfromctl As Short
+        Dim intctr1, intansvalselfromctl As Short
         intctr1 = 0
         Dim strdragtext, stranstext As String
         Dim intUboundval As Integer = UBound(lbldragans)

@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports gCursor 'Adds a reference to gCursor project
 Partial Public Class frmexam
 	Inherits System.Windows.Forms.Form
 	
@@ -53,9 +52,9 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub proctoset_tablepanellayoutdef()
         TableLayoutPanel2.RowStyles(0).SizeType = SizeType.Percent
-        TableLayoutPanel2.RowStyles(0).Height = CSng(100)
+        TableLayoutPanel2.RowStyles(0).Height = 100
         TableLayoutPanel2.RowStyles(1).SizeType = SizeType.Percent
-        TableLayoutPanel2.RowStyles(1).Height = CSng(0)
+        TableLayoutPanel2.RowStyles(1).Height = 0
     End Sub
     'End of Copied Code
 
@@ -67,7 +66,6 @@ Partial Public Class frmexam
         Dim cmdenableorchk As OleDb.OleDbCommand
         Dim rsenableorchk As OleDb.OleDbDataReader
 
-        cmdescanscheck = New OleDb.OleDbCommand
         cmdescanscheck = New OleDb.OleDbCommand("SELECT Answer,[Index] FROM Answers WHERE [Index] = " & shansind & " and Qid=" & shqqid, con)
         rsescanscheck = cmdescanscheck.ExecuteReader
         rsescanscheck.Read()
@@ -174,7 +172,6 @@ Partial Public Class frmexam
         Dim cmdenableorchk As OleDb.OleDbCommand
         Dim rsenableorchk As OleDb.OleDbDataReader
 
-        cmdescanscheck = New OleDb.OleDbCommand
         cmdescanscheck = New OleDb.OleDbCommand("SELECT Answer,[Index] FROM Answers WHERE [Index] = " & shansind & " and Qid=" & shqqid, con)
         rsescanscheck = cmdescanscheck.ExecuteReader
         rsescanscheck.Read()
@@ -225,8 +222,6 @@ Partial Public Class frmexam
         lblmcsaans(intansopt).Text = rsescanscheck.Item(0)
         lblmcsaans(intansopt).MaximumSize = New System.Drawing.Size(panelques.Width - 80, 0)
         rdomcsa(intansopt).Tag = rsescanscheck.Item(1)
-        Dim intAnsInd As Integer
-        intAnsInd = rsescanscheck.Item(1)
 
         rdomcsa(intansopt).Name = "rdomcsa" & intansopt
 

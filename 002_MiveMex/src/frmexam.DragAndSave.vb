@@ -1,7 +1,6 @@
 Imports System.Windows.Forms.Control
 Imports System.Type
 Imports System.Data.OleDb
-Imports clsRegMain.clsRegMain
 Imports System.Management
 Imports System.Windows
 
@@ -12,7 +11,6 @@ Partial Public Class frmexam
     Private Sub populate_dragtype3ques()
         panelques.Visible = True
 
-        Dim varqid As String
         Dim mcsques As String
         Dim length As Int16
 
@@ -129,7 +127,6 @@ Partial Public Class frmexam
             intmaxans = intmaxans + 1
         End While
         rstansdragtype2.Close()
-        Exit Sub
 
     End Sub
 
@@ -600,8 +597,7 @@ Partial Public Class frmexam
     Private Sub save_singletypeans()
         Dim selectansid As Integer
         Dim intcount As Integer
-        Dim cmdanssel, cmdupdatequestids As OleDbCommand
-        Dim rstanssel As OleDbDataReader
+        Dim cmdanssel As OleDbCommand
 
         ' Deleting first makes a save replace the earlier answer. With nothing checked, the
         ' question is left with no saved answer.
@@ -633,11 +629,8 @@ Partial Public Class frmexam
     Private Sub save_multiplechoiceans()
         Dim selectansid As Integer
         Dim intcount As Integer
-        Dim cmdanssel, cmdupdatequestids As OleDbCommand
-        Dim rstanssel As OleDbDataReader
+        Dim cmdanssel As OleDbCommand
 
-        Dim flagfindTag As Boolean
-        flagfindTag = False
         cmdanssel = New OleDbCommand("DELETE * from AnsSelected where QId = ?", con)
         cmdanssel.Parameters.AddWithValue("@QId", gintqid)
         cmdanssel.ExecuteNonQuery()
@@ -651,7 +644,6 @@ Partial Public Class frmexam
                 cmdanssel.Parameters.AddWithValue("@QId", gintqid)
                 cmdanssel.Parameters.AddWithValue("@Answer", selectansid)
                 cmdanssel.ExecuteNonQuery()
-                flagfindTag = True
             End If
 
         Next

@@ -503,7 +503,7 @@ Partial Public Class frmexam
         While fetchname.Read
             strfname = CStr(fetchname.Item(0))
             ' Each result file is App_path()\Simures\<name>.txt.
-            Dim fname As String = CStr(App_path() & "\Simures\" & strfname & ".txt")
+            Dim fname As String = App_path() & "\Simures\" & strfname & ".txt"
 
             If File.Exists(fname) Then
                 File.Delete(fname)
@@ -525,7 +525,7 @@ Partial Public Class frmexam
 
         ' Uses the global gintqid, so this must run after the question is displayed rather than
         ' before.
-        cmdbookmk = New OleDbCommand("SELECT count(*) FROM BookMarkExam where QId = " & CStr(CInt(gintqid)), con)
+        cmdbookmk = New OleDbCommand("SELECT count(*) FROM BookMarkExam where QId = " & CStr(gintqid), con)
         drbookmk = cmdbookmk.ExecuteReader
         drbookmk.Read()
 

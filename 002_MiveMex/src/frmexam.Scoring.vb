@@ -226,7 +226,6 @@ Partial Public Class frmexam
         Dim rdaa As OleDbDataReader
         Dim ctrlindex As Short = 0
         Dim sno As Short
-        Dim sel1 As String
 
         cmd = New OleDbCommand("Select AnsSrno,Question from DragNDrop where QID=" & gintqid & " and Quesctlvisible=yes", con)
         rdaa = cmd.ExecuteReader()
@@ -258,7 +257,6 @@ Partial Public Class frmexam
     End Sub
 
     Private Sub save_dragtype3ans()
-        Dim sno As Short
         Dim anssel As String
         Dim i As Integer
 
@@ -286,7 +284,6 @@ Partial Public Class frmexam
     Private Sub insert_bookmarktable()
         Dim cmd As OleDbCommand
         Dim bocmd As OleDbCommand
-        Dim Rd1 As OleDbDataReader
         'If bookmark checkbox is checked it inserts id in bookmark table else deletes from bookmark
         If chkbookmarkques.CheckState = CheckState.Checked Then
             cmd = New OleDbCommand("SELECT count(*) FROM BookMarkExam where QId = " & gintqid, con)

@@ -458,7 +458,6 @@ Partial Public Class frmexam
     Private Sub create_labelforexplninrevmode(tmpqtyp As String)
         Dim lenofexpln As Integer
         Dim tmpstr As String
-        Dim cntr As Integer = 0
         Dim tmpind As Integer = 0
         tmpstr = fetchexplnfromquestbl()
         lenofexpln = Len(tmpstr)

@@ -21,7 +21,6 @@ Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports gCursorLib
 Imports gCursorLib.gCursor
-Imports clsRegMain
 Imports System.Resources
 Imports System.Threading.Thread
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

@@ -487,9 +487,9 @@ Public Class frmsavedres
 
     End Sub
     Private Sub proctoinsert_macaddfiltertable(ByVal strnline As String)
-        Dim arrayStr(), finalstr As String
-        Dim tmparr(), cmddata() As String
-        Dim intL, intU, i As Integer
+        Dim arrayStr() As String
+        Dim cmddata() As String
+        Dim intU, i As Integer
         Dim wapcmd As OleDb.OleDbCommand
         Dim apname As String
         ReDim cmddata(0)

@@ -143,7 +143,6 @@ Public Class frmsettings
     ''' </summary>
     Private Sub rdocustques_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rdocustques.CheckedChanged
         Dim custdlg As New frmcustomizeques
-        Dim intcheckrecords As Integer = 0
         If rdocustques.Checked = True Then
             custdlg.ShowDialog()
             custdlg.Dispose()
@@ -244,7 +243,7 @@ Public Class frmsettings
 
             End If
         ElseIf rdoselectnoofques.Checked = True Then
-            If Val(txtnoofques.Text) + Val(txtstartfrom.Text.ToString) - 1 > intTotalQuest Then
+            If Val(txtnoofques.Text) + Val(txtstartfrom.Text) - 1 > intTotalQuest Then
                 MsgBox("Sufficient Questions not available", MsgBoxStyle.Information, "Exam Questions")
                 validate_data = False
                 txtnoofques.Focus()
@@ -359,8 +358,7 @@ Public Class frmsettings
     ''' </summary>
     Private Sub frmsettings_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim bCancel As Boolean = e.Cancel
-        Dim bReason As CloseReason = e.CloseReason
-        Select Case bReason
+        Select Case e.CloseReason
             Case CloseReason.UserClosing
                 Dim frm As New frmmode
                 frm.Show()
@@ -451,7 +449,7 @@ Public Class frmsettings
         Dim objdatareader As OleDbDataReader
         objdatareader = objCmd.ExecuteReader
         objdatareader.Read()
-        Dim inttot As Integer, inttotques As Int32
+        Dim inttot As Integer
         inttot = objdatareader(0)
         objdatareader.Close()
         Return inttot
@@ -462,7 +460,7 @@ Public Class frmsettings
         Dim objdatareader As OleDbDataReader
         objdatareader = objCmd.ExecuteReader
         objdatareader.Read()
-        Dim inttot As Integer, inttotques As Int32
+        Dim inttot As Integer
         inttot = objdatareader(0)
         objdatareader.Close()
         Return inttot

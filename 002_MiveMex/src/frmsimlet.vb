@@ -108,7 +108,6 @@ Public Class frmsimlet
         Dim selqus As OleDbCommand
         Dim selqusrdr As OleDbDataReader
 
-        Dim simqid As Integer
 
         panelqid.Visible = True
         panelqid.BringToFront()
@@ -282,7 +281,6 @@ Public Class frmsimlet
     Private Sub save_Simlettypequesans()
         Dim Simletdeleteans As OleDbCommand
         Dim crntans As Integer
-        Dim itemindb As Boolean = False
 
 
         Simletdeleteans = New OleDbCommand("update Simlet_Ans set AnsSel=0 where Qid=? and SubQid=?", con)
@@ -306,7 +304,6 @@ Public Class frmsimlet
                     crntans = Val(chktestsim(cntrbc).Tag)
                     Simletdeleteans = New OleDbCommand("update Simlet_Ans set AnsSel =" & crntans & " where Qid=" & gintqid & " and SubQid = " & simsubqid & " and AnsId=" & crntans, con)
                     Simletdeleteans.ExecuteNonQuery()
-                    itemindb = True
                 End If
             Next
 

@@ -2,7 +2,6 @@ Imports System.Windows.Forms
 Imports System.IO
 Imports System.Data.OleDb
 Imports System.Runtime.InteropServices
-Imports clsRegMain
 
 ''' <summary>
 ''' Form for the single simulation question gintqid. Expected commands and their CmdTyped flags are
@@ -402,7 +401,7 @@ Public Class frmsimulator
         Dim rec_simqueans As OleDb.OleDbDataReader
         Dim anstext As Object
 
-        Dim j, k As Integer
+        Dim k As Integer
         Dim cmdvl1, cmdvl2, cmdvl3, cmdvl4 As String
         If gblnrevbutclk = True Or gblnResOpen = True Then
             anstext = "Correct command for this question is as follows"
@@ -423,8 +422,6 @@ Public Class frmsimulator
             anstext = anstext & vbNewLine & rec_simqueans("DevName") & rec_simqueans("cmdpmt")
 
             strCmdSplit = Split(rec_simqueans("Command"), " ")
-            j = 0
-
             For k = 0 To UBound(strCmdSplit)
 
                 If InStr(strCmdSplit(k), "<") = 1 Then
