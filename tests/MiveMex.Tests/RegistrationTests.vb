@@ -1,4 +1,4 @@
-''' <summary>Help &gt; Register and Manual Activation (001_Registration), and frmEmail's rules.</summary>
+''' <summary>Help &gt; Register and Manual Activation (Registration), and frmEmail's rules.</summary>
 Public Class RegistrationTests
     Private Const Pid As String = "ABCD-1234-EF56-7890"
     Private ReadOnly mail As New Registration.frmEmail
