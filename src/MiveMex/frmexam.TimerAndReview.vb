@@ -328,8 +328,8 @@ Partial Public Class frmexam
         Dim qidcmd As New OleDb.OleDbCommand("SELECT QId FROM QuestIds where [Index] = ?", con)
         qidcmd.Parameters.AddWithValue("@Index", intcurquesind)
         Dim sqlqrdr As OleDb.OleDbDataReader = qidcmd.ExecuteReader()
-        ' Expects a QuestIds row for intcurquesind. The first row is read without checking the result
-        ' of Read.
+        ' Expects a QuestIds row for intcurquesind. The first row is read without checking the
+        ' result of Read.
         sqlqrdr.Read()
         procto_dispquesandansoption(sqlqrdr.Item(0))
         sqlqrdr.Close()
